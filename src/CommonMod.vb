@@ -199,7 +199,7 @@ Module CommonMod
                 End If
             End If
             thiszip = New C1.C1Zip.C1ZipFile()
-            bakfile = "InfoSafe-" & Year(Now) & Format(Month(Now), "00") & Format(Day(Now), "00") & "-" & Format(Hour(Now), "00") & Format(Minute(Now), "00") & ".zip"
+            bakfile = "InfoSafe-" & Year(Now) & Format(Month(Now), "00") & Format(VB.Day(Now), "00") & "-" & Format(Hour(Now), "00") & Format(Minute(Now), "00") & ".zip"
             Try
                 If My.Computer.FileSystem.DirectoryExists(backupPath) = False Then My.Computer.FileSystem.CreateDirectory(backupPath)
                 thiszip.Create(backupPath & bakfile)
@@ -1046,7 +1046,7 @@ Module CommonMod
                 monarray(9) = 31
                 monarray(10) = 30
                 monarray(11) = 31
-                n = Day(Now) + 14
+                n = VB.Day(Now) + 14
                 If n > monarray(Month(Now) - 1) Then
                     mon = Month(Now) + 1
                     n = n - monarray(Month(Now) - 1)
@@ -1065,9 +1065,9 @@ Module CommonMod
                 mon = Val(Left(fExpDate, InStr(fExpDate, "/") - 1))
                 n = Val(Mid(fExpDate, InStr(fExpDate, "/") + 1, InStrRev(fExpDate, "/") - InStr(fExpDate, "/")))
                 expired = 1 'assume unless
-                If mon = Month(Now) And n >= Day(Now) Then expired = 0
-                If mon > 1 And mon = (Month(Now) + 1) And n <= (Day(Now)) Then expired = 0
-                If mon = 1 And Month(Now) = 12 And n <= (Day(Now)) Then expired = 0
+                If mon = Month(Now) And n >= VB.Day(Now) Then expired = 0
+                If mon > 1 And mon = (Month(Now) + 1) And n <= (VB.Day(Now)) Then expired = 0
+                If mon = 1 And Month(Now) = 12 And n <= (VB.Day(Now)) Then expired = 0
                 If expired = 1 Then
                     regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\QuareNo\InfoSafe")
                     If regKey IsNot Nothing Then

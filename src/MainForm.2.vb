@@ -8,16 +8,16 @@ Imports VB6 = Microsoft.VisualBasic.Compatibility.VB6
 Partial Friend Class MainForm
 	Inherits System.Windows.Forms.Form
 	Public Sub ChangeMode(ByRef Mode As String)
-        ' Old latches at "Add": once set, later Edit or Clear calls leave it alone until it is
+        ' ptMode latches at "Add": once set, later Edit or Clear calls leave it alone until it is
         ' assigned directly, as the cancel and delete handlers do. An add or edit on an empty
         ' table also sets it to "Add".
-        If Old <> "Add" Then Old = Mode
+        If ptMode <> "Add" Then ptMode = Mode
 		If Mode = "Add" Or Mode = "Edit" Then
 			cmdNewCancel.Visible = True
 			cmdNewSave.Visible = True
 			StatusBar1.Items.Item(1).Text = "EDIT MODE"
 			'check if db empty
-			If count_records("InfoSafeMain") = 0 Then Old = "Add"
+			If count_records("InfoSafeMain") = 0 Then ptMode = "Add"
 		Else
 			cmdNewCancel.Visible = False
 			cmdNewSave.Visible = False
@@ -232,8 +232,8 @@ Partial Friend Class MainForm
                 cboCat.Text = cboCat.Text.Substring(0, 25)
                 cboCat.SelectionStart = 25
             End If
-            ' Any difference from the makeCategory snapshot counts as an edit.
-            If makeCategory <> cboCat.Text And frmReady = True Then ChangeMode("Edit")
+            ' Any difference from the CatString snapshot counts as an edit.
+            If CatString <> cboCat.Text And frmReady = True Then ChangeMode("Edit")
             s = New OleDb.OleDbCommand
             s.Connection = con
             ' Labels come from the category row matched by CreateKey of the typed text and are not
@@ -341,7 +341,7 @@ Partial Friend Class MainForm
                     If removed = SelCount Then Exit For
                 End If
             Next i
-            Old = ""
+            ptMode = ""
             If Criteria = "" Then
                 StatusBar1.Items.Item(0).Text = "Listing All: "
             Else
@@ -411,7 +411,7 @@ Partial Friend Class MainForm
                 SaveOldVars()
             Else
                 ' For a copy the current fields are kept and only the title is marked. Blanking
-                ' the snapshot below makes filled fields differ from it; with makeCategory empty,
+                ' the snapshot below makes filled fields differ from it; with CatString empty,
                 ' any non-empty category counts as a change in cboCat_TextChanged.
                 txtValue0.Text = txtValue0.Text & " - Copy"
                 makePass = ""
@@ -439,11 +439,11 @@ Partial Friend Class MainForm
                 makeNote10 = ""
                 makeNote11 = ""
                 makeNote12 = ""
-                makeCategory = ""
+                CatString = ""
             End If
             makeDupe = False
             ChangeMode("Add")
-            Old = "Add"
+            ptMode = "Add"
             ' frmReady must be True before the index changes so the cboCat handlers run and load
             ' the category's labels. Going through -1 forces a change event even when i is the
             ' current index; with one item or none the box stays empty.
@@ -464,13 +464,13 @@ Partial Friend Class MainForm
             intIndex = gridMain.RowSel
             ' Only an add is undone, by reloading the selected grid row; after an edit the typed
             ' text stays in the fields.
-            If Old = "Add" Then
+            If ptMode = "Add" Then
                 ShowFields(gridMain.GetData(gridMain.RowSel, 2))
             End If
-            ' ChangeMode does not overwrite Old while it is "Add", so Old is reset directly
+            ' ChangeMode does not overwrite ptMode while it is "Add", so ptMode is reset directly
             ' afterwards.
             ChangeMode("Clear")
-            Old = ""
+            ptMode = ""
             If gridMain.Rows.Count > 0 Then
                 gridMain.Rows.Item(intIndex).Selected = True
                 gridMain.RowSel = intIndex

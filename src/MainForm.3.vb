@@ -68,8 +68,8 @@ Partial Friend Class MainForm
 			' ** If editing existing record, then the key is unchanged **
 			tempKey = ExistingKey
 			' The key is derived from the title, so a new key is made only when the title text
-			' differs from the loaded Item.
-			If Item <> tempValues(0) Then tempKey = CreateKey(tempValues(0))
+			' differs from the loaded title (ph).
+			If ph <> tempValues(0) Then tempKey = CreateKey(tempValues(0))
 			
 			' ** Data validation **
 			If txtValue0.Text = "" Then
@@ -80,7 +80,7 @@ Partial Friend Class MainForm
 			End If
 			
 			'** If Item value was changed, then delete the old record and save as new - this ensures uniqueness in database **
-			If tempValues(0) <> Item AndAlso (ptMode <> "Add" And tempValues(0) <> Item) Then
+			If tempValues(0) <> ph AndAlso (ptMode <> "Add" And tempValues(0) <> ph) Then
 				' A changed title is saved as a delete followed by a fresh add. Switching ptMode
 				' to "Add" makes the save below take the add path and write a new category index
 				' entry.
@@ -139,7 +139,7 @@ Partial Friend Class MainForm
 			End If
 			
 			' ** Now refresh the list and highlight the title value **
-			If ptMode = "Add" Or Item <> tempValues(0) Then
+			If ptMode = "Add" Or ph <> tempValues(0) Then
 				
 				ShowRecords()
 				ShowFields(tempKey)
@@ -260,7 +260,7 @@ Partial Friend Class MainForm
 			LoadFieldsArray()
 			
 			'** Determine if lock functionality is enabled and lock screen **
-			If get_pref("InfoSafePrefs", pw_fKey) <> "" Then ShowLockForm()
+			If get_pref("InfoSafePrefs", pw_fKey) <> "" Then run_pw_prompt()
 			
 			'** Build the array overlay **
 			build_array_overlay(currPW)
@@ -281,6 +281,7 @@ Partial Friend Class MainForm
 			cmdNewCancel.Visible = False
 			RestoreFormPosition(Me)
 			frmReady = True
+			close_splash()
 			
 		End Try
 	End Sub
@@ -590,7 +591,7 @@ Partial Friend Class MainForm
 			' Timer1 is turned off before locking so the lock is not repeated while the screen
 			' stays idle.
 			Timer1.Enabled = False
-			LockScreen()
+			start_timer()
 		End If
 		
 	End Sub

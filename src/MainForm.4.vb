@@ -36,12 +36,12 @@ Partial Friend Class MainForm
 
 
     Private Sub txtValue7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValue7.KeyPress
-        If sBeep(Asc(e.KeyChar), txtValue1) = False Then e.Handled = True
+        If HandleEnterKey(Asc(e.KeyChar), txtValue1) = 0 Then e.Handled = True
 
     End Sub
 
     Private Sub txtValue8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValue8.KeyPress
-        If sBeep(Asc(e.KeyChar), txtValue1) = False Then e.Handled = True
+        If HandleEnterKey(Asc(e.KeyChar), txtValue1) = 0 Then e.Handled = True
 
     End Sub
 

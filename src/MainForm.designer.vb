@@ -123,51 +123,51 @@ Partial Class MainForm
 	Friend WithEvents mnuItem25 As System.Windows.Forms.ToolStripMenuItem
 #End Region
 
-	Private strText1 As String
-	Private strText2 As String
+	Private ptMode As String
+	Private ExistingKey As String
 	Public no_list As Boolean
-	Private strText3 As String
-	Private strText4 As String
-	Private strText5 As String
-	Private strText6 As String
-	Private strText7 As String
-	Private strText8 As String
-	Private strText9 As String
-	Private strText10 As String
-	Private strText11 As String
-	Private strText12 As String
-	Private strText13 As String
-	Private strText14 As String
-	Private strText15 As String
-	Private strText16 As String
-	Private strText17 As String
-	Private strText18 As String
-	Private strText19 As String
-	Private strText20 As String
-	Private strText21 As String
-	Private strText22 As String
-	Private strText23 As String
-	Private strText24 As String
-	Private strText25 As String
-	Private strText26 As String
-	Private strText27 As String
-	Private strText28 As String
-	Private strText29 As String
-	Private strText30 As String
-	Private strText31 As String
-	Private strText32 As String
-	Private strText33 As String
-	Private strText34 As String
-	Private strText35 As String
-	Private strText36 As String
-	Private strText37 As String
-	Private strText38 As String
-	Private strText39 As String
-	Private strText40 As String
-	Private strText41 As String
-	Private strText42 As String
+	Private CatString As String
+	Private sr_cat As String
+	Private sr_filter As String
+	Private sr_fld0 As String
+	Private sr_fld1 As String
+	Private sr_fld2 As String
+	Private sr_fld3 As String
+	Private sr_fld4 As String
+	Private sr_fld5 As String
+	Private sr_fld6 As String
+	Private sr_fld7 As String
+	Private sr_fld8 As String
+	Private sr_fld9 As String
+	Private sr_fld10 As String
+	Private sr_fld11 As String
+	Private makePass As String
+	Private makeKeyword1 As String
+	Private makeKeyword2 As String
+	Private makeKeyword3 As String
+	Private makeKeyword4 As String
+	Private makeKeyword5 As String
+	Private makeKeyword6 As String
+	Private makeKeyword7 As String
+	Private makeKeyword8 As String
+	Private makeKeyword9 As String
+	Private makeKeyword10 As String
+	Private makeKeyword11 As String
+	Private makeKeyword12 As String
+	Private makeNote1 As String
+	Private makeNote2 As String
+	Private makeNote3 As String
+	Private makeNote4 As String
+	Private makeNote5 As String
+	Private makeNote6 As String
+	Private makeNote7 As String
+	Private makeNote8 As String
+	Private makeNote9 As String
+	Private makeNote10 As String
+	Private makeNote11 As String
+	Private makeNote12 As String
 	Private strText43 As String
-	Private blnFlag As Boolean
+	Private HotSync As Boolean
 
-	Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
+	Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
 End Class

@@ -342,32 +342,32 @@ Partial Friend Class MainForm
 	'Saves Old Variables for Later Update Checking
 	Public Sub SaveOldVars()
 		
-		old_key = txtKey.Text
-		old_value0 = txtValue0.Text
-		old_field0 = cboField0.Text
-		old_value1 = txtValue1.Text
-		old_field1 = cboField1.Text
-		old_value2 = txtValue2.Text
-		old_field2 = cboField2.Text
-		old_value3 = txtValue3.Text
-		old_field3 = cboField3.Text
-		old_value4 = txtValue4.Text
-		old_field4 = cboField4.Text
-		old_value5 = txtValue5.Text
-		old_field5 = cboField5.Text
-		old_value6 = txtValue6.Text
-		old_field6 = cboField6.Text
-		old_value7 = txtValue7.Text
-		old_field7 = cboField7.Text
-		old_value8 = txtValue8.Text
-		old_field8 = cboField8.Text
-		old_value9 = txtValue9.Text
-		old_field9 = cboField9.Text
-		old_field10 = cboField10.Text
-		old_value10 = txtValue10.Text
-		old_field11 = cboField11.Text
-		old_value11 = txtValue11.Text
-		old_cat = cboCat.Text
+		ExistingKey = txtKey.Text
+		ph = txtValue0.Text
+		pi = cboField0.Text
+		pj = txtValue1.Text
+		pk = cboField1.Text
+		pl = txtValue2.Text
+		pm = cboField2.Text
+		pn = txtValue3.Text
+		po = cboField3.Text
+		pp = txtValue4.Text
+		pq = cboField4.Text
+		BA0AA = txtValue5.Text
+		CA0A0 = cboField5.Text
+		pr = txtValue6.Text
+		ps = cboField6.Text
+		pt = txtValue7.Text
+		pu = cboField7.Text
+		pv = txtValue8.Text
+		pw = cboField8.Text
+		px = txtValue9.Text
+		py = cboField9.Text
+		pz = cboField10.Text
+		qa = txtValue10.Text
+		B00AA = cboField11.Text
+		C00A0 = txtValue11.Text
+		CatString = cboCat.Text
 		
 	End Sub
 	
