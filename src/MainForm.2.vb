@@ -76,6 +76,7 @@ Partial Friend Class MainForm
                 If Not rs.GetValue(25) Is DBNull.Value Then txtValue10.Text = decode(rs.GetString(25))
                 If Not rs.GetValue(26) Is DBNull.Value Then cboField11.Text = decode(rs.GetString(26))
                 If Not rs.GetValue(27) Is DBNull.Value Then txtValue11.Text = decode(rs.GetString(27))
+                SaveOldVars()
 
 
             End If

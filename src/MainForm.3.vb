@@ -228,12 +228,6 @@ Partial Friend Class MainForm
 			gridMain.SetData(0, 1, "Category")
 			gridMain.Cols(2).Visible = False
 			
-			'** Load master list data **
-			frmSplash.lblSplashStatus.Text = "Loading master list data..."
-			frmSplash.Refresh()
-			LoadCombos()
-			cmdListAll_Click(cmdListAll, New System.EventArgs())
-			
 			''******************************************
 			''* Enable the system idle timer to lock the screen
 			''* after a certain period of inactivity
@@ -264,6 +258,12 @@ Partial Friend Class MainForm
 			
 			'** Build the array overlay **
 			build_array_overlay(currPW)
+			
+			'** Load master list data **
+			frmSplash.lblSplashStatus.Text = "Loading master list data..."
+			frmSplash.Refresh()
+			LoadCombos()
+			cmdListAll_Click(cmdListAll, New System.EventArgs())
 			
 			'** Modify menu based on install type **
 			If (InstallType = "Win") Then mnuHandheld.Visible = False
@@ -385,7 +385,7 @@ Partial Friend Class MainForm
 	End Sub
 	
 	Public Sub mnuDupe_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuDupe.Click
-		cmdDelete_Click(cmdDelete, New System.EventArgs())
+		cmDupe_Click(cmDupe, New System.EventArgs())
 	End Sub
 	
 	Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click
@@ -479,6 +479,7 @@ Partial Friend Class MainForm
 	End Sub
 	
 	Public Sub mnuSaveAll_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSaveAll.Click
+		If cmdNewSave.Visible Then cmdNewSave_Click(cmdNewSave, New System.EventArgs())
 	End Sub
 	
 	Public Sub mnuSearch_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuSearch.Click

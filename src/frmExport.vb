@@ -455,7 +455,7 @@ Friend Class frmExport
             End If
 
             'How many to export?
-            If ReadINI("Main", "PrintRange", "all", INIfile) = "selected" Then
+            If ReadINI("Main", "ExportRange", "all", INIfile) = "selected" Then
                 optExportSelected.Checked = True
             End If
 
@@ -463,7 +463,7 @@ Friend Class frmExport
             Dim TempType As String
 
             'Overwrite with saved
-            TempType = ReadINI("Main", "ExportDelim", "comma", INIfile)
+            TempType = ReadINI("Main", "ExportType", "comma", INIfile)
             If TempType = "comma" Then
                 optDLcomma.Checked = True
             ElseIf TempType = "tab" Then

@@ -283,8 +283,8 @@ Friend Class frmImport
                     result = WriteINI("Main", "ImportFields", imp_ord, INIfile)
                     result = WriteINI("Main", "ImportFields2", imp_ord2, INIfile)
                     result = WriteINI("Main", "ImportFields3", imp_ord3, INIfile)
-                    result = WriteINI("Main", "ImportHeaderRow", CStr(chkHeader.Checked), INIfile)
-                    result = WriteINI("Main", "ImportFieldnames", CStr(chkFieldnames.Checked), INIfile)
+                    result = WriteINI("Main", "ImportHeaderRow", CStr(chkHeader.CheckState), INIfile)
+                    result = WriteINI("Main", "ImportFieldnames", CStr(chkFieldnames.CheckState), INIfile)
                     Dim imp_start As String = CStr(0)
                     If optDLtab.Checked = True Then
                         result = WriteINI("Main", "ImportDelim", "tab", INIfile)

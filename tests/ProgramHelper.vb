@@ -22,20 +22,57 @@ Friend Module ProgramHelper
 
     ' Runs MainForm_Load through Show; the evaluation notice is answered with OK as a user would.
     Friend Function StartMainForm() As InfoSafePlus.MainForm
+        Forms.MainForm = Nothing
+        Answering(Sub() Forms.MainForm.Show())
+        Return Forms.MainForm
+    End Function
+
+    ' Passwords typed into each password prompt, in turn.
+    Friend ReadOnly Passwords As New Queue(Of String)
+    Friend PasswordPrompts As Integer
+
+    ' Message boxes and the evaluation notice get OK.
+    Private Sub AnswerDialogs()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If TypeOf f Is InfoSafePlus.frmPassword Then
+                Dim prompt As InfoSafePlus.frmPassword = CType(f, InfoSafePlus.frmPassword)
+                PasswordPrompts += 1
+                prompt.txtPassword.Text = Passwords.Dequeue()
+                prompt.cmdOK.PerformClick()
+            ElseIf TypeOf f Is InfoSafePlus.frmNag OrElse f.GetType().Name.Contains("MessageBox") Then
+                f.Close()
+            End If
+        Next
+    End Sub
+
+    ' Runs a step that may open a modal window, answering it as AnswerDialogs does.
+    Friend Sub Answering(ByVal stepToRun As Action)
         Using closer As New Timer()
             closer.Interval = 200
             AddHandler closer.Tick, Sub() AnswerDialogs()
             closer.Start()
-            Forms.MainForm = Nothing
-            Forms.MainForm.Show()
+            stepToRun()
             Application.DoEvents()
         End Using
-        Return Forms.MainForm
-    End Function
-
-    Private Sub AnswerDialogs()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If TypeOf f Is InfoSafePlus.frmNag Then f.Close()
-        Next
     End Sub
+
+    ' A record as the program saves it, with the overlay of the given password.
+    Friend Sub SaveBankRecord(ByVal dir As String)
+        CommonMod.dataPath = dir
+        CommonMod.setup_conn()
+        Module1.build_array_overlay("")
+        Module1.save_record("add", 0, 0, "my bank", "My Bank", "Bank Accounts", "Bank", "Account Number", "12345", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+        CommonMod.con.Close()
+    End Sub
+
+    Friend Function RecordValues(ByVal column As String) As List(Of String)
+        Dim values As New List(Of String)
+        CommonMod.cmd.CommandText = "SELECT " & column & " FROM InfoSafeMain ORDER BY [Key]"
+        Dim rs = CommonMod.cmd.ExecuteReader()
+        While rs.Read()
+            values.Add(rs.GetString(0))
+        End While
+        rs.Close()
+        Return values
+    End Function
 End Module
