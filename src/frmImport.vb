@@ -333,8 +333,8 @@ Friend Class frmImport
                                     End If
                                 End If
                             Next tx
-                            ' A named category is looked up so that its stored spelling and its
-                            ' ten labels (columns 4 to 13) replace the defaults.
+                            ' A named category is looked up so that its stored spelling (column 3)
+                            ' and its labels (columns 5 to 13) replace the defaults.
                             If add_array(1) <> "Unfiled" And add_array(1) <> "" Then
                                 Dim OleDbC As New OleDbCommand
                                 OleDbC.Connection = con
@@ -345,10 +345,10 @@ Friend Class frmImport
                                     oleReader.Read()
                                     'category is in list, import it, but without owner or shared
                                     For tx = 0 To 9
-                                        ' Slot 1 takes column 4. Label slots 3, 5, ... 19 take
+                                        ' Slot 1 takes column 3. Label slots 3, 5, ... 19 take
                                         ' columns 5 to 13.
                                         If tx = 0 Then
-                                            add_array(1) = oleReader.GetString(4)
+                                            add_array(1) = oleReader.GetString(3)
                                         Else
                                             add_array(2 * tx + 1) = oleReader.GetString(4 + tx)
                                         End If

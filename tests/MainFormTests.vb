@@ -2,7 +2,7 @@
 Public Class MainFormTests
     <Fact>
     Public Sub PasswordIsAskedAgainAfterAWrongOneAndTheFirstRecordReadsAsSaved()
-        SaveBankRecord(FreshDataFolder())
+        SaveRecords(FreshDataFolder(), "My Bank")
         StartMainForm()
         Dim setPassword As New InfoSafePlus.frmSetPassword()
         setPassword.Show()
@@ -22,7 +22,7 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub RecordEditedAfterAStartAndAfterItsOwnSaveIsChangedInPlace()
-        SaveBankRecord(FreshDataFolder())
+        SaveRecords(FreshDataFolder(), "My Bank")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
 
         main.txtValue0.Text = "My Big Bank"
@@ -39,12 +39,61 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub DuplicateMenuCopiesTheRecordAndSaveAllSavesIt()
-        SaveBankRecord(FreshDataFolder())
+        SaveRecords(FreshDataFolder(), "My Bank")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
 
         Answering(Sub() main.mnuDupe.PerformClick())
         Answering(Sub() main.mnuSaveAll.PerformClick())
 
         Assert.Equal(New String() {"My Bank", "My Bank - Copy"}, RecordValues("Value0"))
+    End Sub
+End Class
+
+' Delete, print and backup of the records listed.
+Public Class RecordListTests
+    <Fact>
+    Public Sub DeleteRemovesTheSelectedRecordsOnly()
+        SaveRecords(FreshDataFolder(), "Alpha", "Beta", "Gamma")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+
+        main.gridMain.Rows(3).Selected = True
+        Answering(Sub() main.cmdDelete.PerformClick())
+
+        Assert.Equal(New String() {"Beta"}, RecordValues("Value0"))
+        Assert.Equal("Beta", main.gridMain.GetData(1, 0))
+    End Sub
+
+    <Fact>
+    Public Sub PrintDetailsShowsEachRecordDecodedOnItsOwnPage()
+        SaveRecords(FreshDataFolder(), "Alpha", "Beta")
+        StartMainForm()
+        Forms.frmPrintOptions.optPrintAll.Checked = True
+        Forms.frmPrintOptions.optPrintDetails.Checked = True
+        Forms.frmPrintOptions.chkNewPage.Checked = True
+
+        Forms.PrintPreview = Nothing
+        Forms.PrintPreview.Show()
+        Dim pages As List(Of String) = Forms.PrintPreview.C1PrintDocument1.Pages
+
+        Assert.Equal(2, pages.Count)
+        Assert.Contains("Alpha", pages(0))
+        Assert.Contains("Account Number", pages(0))
+        Assert.Contains("12345", pages(0))
+        Assert.Contains("Bank Accounts", pages(1))
+        Assert.Contains("Page 2 of 2", pages(1))
+    End Sub
+
+    <Fact>
+    Public Sub BackupZipsTheDatabaseIntoTheBackupFolder()
+        SaveRecords(FreshDataFolder(), "Alpha")
+        StartMainForm()
+        CommonMod.backupPath = Path.Combine(Path.GetTempPath(), "isp-backup-" & Guid.NewGuid().ToString("N")) & "/"
+
+        Answering(AddressOf CommonMod.backup_common)
+
+        Dim zip As String = Directory.GetFiles(CommonMod.backupPath, "InfoSafe-*.zip").Single()
+        Using archive As System.IO.Compression.ZipArchive = System.IO.Compression.ZipFile.OpenRead(zip)
+            Assert.Contains("InfoSafePlus.mdb", archive.Entries.Select(Function(e) e.FullName))
+        End Using
     End Sub
 End Class

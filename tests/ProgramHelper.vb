@@ -31,7 +31,7 @@ Friend Module ProgramHelper
     Friend ReadOnly Passwords As New Queue(Of String)
     Friend PasswordPrompts As Integer
 
-    ' Message boxes and the evaluation notice get OK.
+    ' Message boxes get Yes or OK, the evaluation notice OK.
     Private Sub AnswerDialogs()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             If TypeOf f Is InfoSafePlus.frmPassword Then
@@ -39,8 +39,11 @@ Friend Module ProgramHelper
                 PasswordPrompts += 1
                 prompt.txtPassword.Text = Passwords.Dequeue()
                 prompt.cmdOK.PerformClick()
-            ElseIf TypeOf f Is InfoSafePlus.frmNag OrElse f.GetType().Name.Contains("MessageBox") Then
+            ElseIf TypeOf f Is InfoSafePlus.frmNag Then
                 f.Close()
+            ElseIf f.GetType().Name.Contains("MessageBox") Then
+                Dim answer As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" Or b.Text.Replace("&", "") = "OK")
+                If answer Is Nothing Then f.Close() Else answer.PerformClick()
             End If
         Next
     End Sub
@@ -56,12 +59,14 @@ Friend Module ProgramHelper
         End Using
     End Sub
 
-    ' A record as the program saves it, with the overlay of the given password.
-    Friend Sub SaveBankRecord(ByVal dir As String)
+    ' Records as the program saves them, with no password.
+    Friend Sub SaveRecords(ByVal dir As String, ByVal ParamArray titles() As String)
         CommonMod.dataPath = dir
         CommonMod.setup_conn()
         Module1.build_array_overlay("")
-        Module1.save_record("add", 0, 0, "my bank", "My Bank", "Bank Accounts", "Bank", "Account Number", "12345", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+        For Each title As String In titles
+            Module1.save_record("add", 0, 0, Module1.CreateKey(title), title, "Bank Accounts", "Bank", "Account Number", "12345", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
+        Next
         CommonMod.con.Close()
     End Sub
 

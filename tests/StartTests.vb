@@ -2,7 +2,7 @@
 Public Class StartTests
     <Fact>
     Public Sub StartListsTheRecordsOfTheDataFolder()
-        SaveBankRecord(FreshDataFolder())
+        SaveRecords(FreshDataFolder(), "My Bank")
 
         Dim main As InfoSafePlus.MainForm = StartMainForm()
 
