@@ -17,6 +17,7 @@ Friend Module ProgramHelper
         key.SetValue("data_path", dir)
         key.SetValue("install_type", "Win")
         CommonMod.con.Close()
+        Module1.currPW = ""
         Return dir
     End Function
 
