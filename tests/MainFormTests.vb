@@ -97,3 +97,22 @@ Public Class RecordListTests
         End Using
     End Sub
 End Class
+
+' The master lists of field names and categories.
+Public Class MasterListTests
+    <Fact>
+    Public Sub FieldNameAddedInTheMasterListReachesTheFieldBoxes()
+        FreshDataFolder()
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        CommonMod.activeDB = "field"
+        Dim master As InfoSafePlus.frmMasterCat = Forms.frmMasterCat
+        master.Show()
+        master.txtCat.Text = "Locker Code"
+        Answering(Sub() master.cmdAdd.PerformClick())
+
+        Assert.True(master.gridMaster.FindRow("Locker Code", 1, 0, False) > 0)
+        Forms.frmMasterCat = Nothing
+        main.LoadCombos()
+        Assert.Contains("Locker Code", main.cboField0.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+    End Sub
+End Class
