@@ -195,12 +195,13 @@ Partial Friend Class MainForm
             ' The header row is excluded: a header plus 5 rows shows "5 records".
             StatusBar1.Items.Item(0).Text = StatusBar1.Items.Item(0).Text & Trim(Str(gridMain.Rows.Count - 1)) & " records"
             gridMain.Redraw = True
-            ChangeMode("Clear")
             If gridMain.Rows.Count > 1 Then
                 gridMain.Row = 1
                 gridMain.RowSel = 1
                 ShowFields(gridMain.GetData(1, 2))
-            Else
+            End If
+            ChangeMode("Clear")
+            If gridMain.Rows.Count <= 1 Then
                 ' With no filter, an empty search is reported and falls back to the full list;
                 ' that call clears Criteria, so it does not repeat.
                 If cboFilter.SelectedIndex = 0 And Criteria <> "" Then
@@ -348,7 +349,7 @@ Partial Friend Class MainForm
             Else
                 StatusBar1.Items.Item(0).Text = "Search Results: "
             End If
-            StatusBar1.Items.Item(0).Text = StatusBar1.Items.Item(0).Text & "(" & Trim(Str(gridMain.Rows.Count)) & " records)"
+            StatusBar1.Items.Item(0).Text = StatusBar1.Items.Item(0).Text & "(" & Trim(Str(gridMain.Rows.Count - 1)) & " records)"
             frmReady = True
             ' After SelCount rows at or before I0 are removed, the row that followed I0 moves up
             ' to I0 - SelCount + 1. With rows 2 and 6 selected, I0 is 6 and idx1 is 5, which is
@@ -359,7 +360,7 @@ Partial Friend Class MainForm
             ElseIf idx1 > gridMain.Rows.Count - 1 And gridMain.Rows.Count > 0 Then
                 gridMain.Rows.Item(gridMain.Rows.Count - 1).Selected = True
             End If
-            ShowFields(gridMain.GetData(i, 2))
+            ShowFields(gridMain.GetData(Math.Min(idx1, gridMain.Rows.Count - 1), 2))
             Exit Sub
         Catch excep As Exception
             ShowError(excep, "cmdDelete_Click")

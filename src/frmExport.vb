@@ -60,7 +60,7 @@ Friend Class frmExport
                     retstring = decode(retstring)
                 End If
                 ' Each CR in the value is written as the two characters \n.
-                retstring = Replace(retstring, CR, "\n")
+                retstring = Replace(Replace(retstring, CR, "\n"), vbLf, "\n")
                 ' A value is quoted only when it contains the delimiter. Every field, including
                 ' the last, is followed by DL.
                 If InStr(retstring, DL) <> 0 Then

@@ -483,6 +483,7 @@ Friend Class frmImport
             ' reset.
             build_array_overlay(currPW)
             cmdImport.Visible = True
+            cmdFileName.Visible = True
             lblCount.Text = ""
             Me.Close()
         End Try
@@ -648,16 +649,12 @@ Friend Class frmImport
                 If t > -1 Then
                     ' Quotes mark field boundaries only with a comma separator. With tab, quote
                     ' characters stay in the value.
-                    If ((Mid(bigstr, t + 1, 1) = """" And t > 0 And sep = ",") Or (bigstr.Substring(0, 1) = """" And t = 0 And sep = ",")) Then
-                        t = t + 1
-                        t1 = bigstr.IndexOf(""",", t) + t
-                        Do While (Mid(bigstr, t1 - 1, 1) = """" And Not (Mid(bigstr, t1 - 2, 1) = """"))
-                            If bigstr.IndexOf(""",", CInt(Len(bigstr) - t1)) < 1 Then Exit Do
-                            t1 = bigstr.IndexOf(""",", CInt(Len(bigstr) - t1)) + t1
-                            'make sure the end quote is trailed by a comma - could be embedded quotes in text
-                        Loop
+                    If ((Mid(bigstr, t + 2, 1) = """" And t > 0 And sep = ",") Or (bigstr.Substring(0, 1) = """" And t = 0 And sep = ",")) Then
+                        ' t moves from the separator to the opening quote; t1 is the closing quote.
+                        If t > 0 Then t = t + 1
+                        t1 = bigstr.IndexOf(""",", t + 1)
                         'now t and t1 are the start and end positions of the field, copy it over to ar()
-                        ar(t2) = Mid(bigstr, t + 1, t1 - t - 1)
+                        ar(t2) = Mid(bigstr, t + 2, t1 - t - 1)
                         'if there are any quotes in the text, take out the second one
                         'CAUTION - could be a double quote in there, so check for that
                         ar(t2) = Replace(ar(t2), """""", """")

@@ -222,6 +222,13 @@ Namespace Global.C1.Win.C1FlexGrid
             BaseSelectionChanged()
         End Sub
 
+        ' Mono gives no focus back on a click when the grid is still its form's ActiveControl
+        ' (after a modal dialog has closed), so keys and menu shortcuts would go elsewhere.
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            If Not Focused Then Focus()
+            MyBase.OnMouseDown(e)
+        End Sub
+
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             If _redraw Then MyBase.OnPaint(e)
         End Sub

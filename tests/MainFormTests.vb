@@ -61,6 +61,7 @@ Public Class RecordListTests
 
         Assert.Equal(New String() {"Beta"}, RecordValues("Value0"))
         Assert.Equal("Beta", main.gridMain.GetData(1, 0))
+        Assert.Equal("Beta", main.txtValue0.Text)
     End Sub
 
     <Fact>
