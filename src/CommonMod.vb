@@ -933,6 +933,7 @@ Module CommonMod
         Dim pstate As String
         pstate = ReadINI("Form", "State", "", INIfile)
         If pstate <> "" Then
+            f.StartPosition = System.Windows.Forms.FormStartPosition.Manual
             f.Left = CInt(ReadINI("Form", "Left", "0", INIfile))
             If f.Left < -10 Then f.Left = 0
             f.Top = CInt(ReadINI("Form", "Top", "0", INIfile))

@@ -286,6 +286,22 @@ Partial Friend Class MainForm
 		End Try
 	End Sub
 	
+	' The unsaved-changes prompt is skipped when the close comes from a restore or a detected
+	' hotsync. Yes cancels the close; FormClosed, which cannot, then never runs.
+	Private Sub MainForm_FormClosing(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+		If justRestored = False And HotSync = False Then
+			If cmdNewSave.Visible = True Then
+				Dim cancelClose As String
+				cancelClose = "You have made changes that have not been saved." & CR & CR
+				cancelClose = cancelClose & "Do you want to go back and save changes?"
+				result = MsgBox(cancelClose, MsgBoxStyle.OKOnly Or MsgBoxStyle.YesNo, "Changes Not Saved")
+				' Result 6 is the Yes button. OKOnly is zero, so only YesNo takes effect in
+				' the style.
+				If result = 6 Then e.Cancel = True
+			End If
+		End If
+	End Sub
+	
 	Private Sub MainForm_FormClosed(ByVal eventSender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 		
 		'*********************************************************
@@ -293,20 +309,6 @@ Partial Friend Class MainForm
 		'*********************************************************
 		
 		Try
-			
-			' The unsaved-changes prompt is skipped when the close comes from a restore or a
-			' detected hotsync.
-			If justRestored = False And HotSync = False Then
-				If cmdNewSave.Visible = True Then
-					Dim cancelClose As String
-					cancelClose = "You have made changes that have not been saved." & CR & CR
-					cancelClose = cancelClose & "Do you want to go back and save changes?"
-					result = MsgBox(cancelClose, MsgBoxStyle.OKOnly Or MsgBoxStyle.YesNo, "Changes Not Saved")
-					' Result 6 is the Yes button. OKOnly is zero, so only YesNo takes effect in
-					' the style.
-					If result = 6 Then Exit Sub
-				End If
-			End If
 			
 			Cursor.Current = Cursors.WaitCursor
 			SaveFormPosition(Me)
@@ -389,7 +391,7 @@ Partial Friend Class MainForm
 	End Sub
 	
 	Public Sub mnuExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExit.Click
-		Application.Exit()
+		Me.Close()
 	End Sub
 	
 	Public Sub mnuExport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuExport.Click

@@ -89,6 +89,8 @@ Friend Class frmPrintOptions
             'Print Type...
             If ReadINI("Main", "PrintType", "details", CommonMod.INIfile) = "list" Then
                 optPrintList.Checked = True
+            Else
+                optPrintDetails.Checked = True
             End If
 
             'Printed Font Size...
