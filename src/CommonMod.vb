@@ -708,7 +708,12 @@ Module CommonMod
     End Function
     Public Sub OpenWebSite(ByRef handle As Integer, ByRef webpage As String)
         Try
-            System.Diagnostics.Process.Start(webpage)
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                ' the desktop's opener takes an address without a scheme for a file
+                System.Diagnostics.Process.Start("xdg-open", If(webpage Like "*://*" Or webpage Like "mailto:*", webpage, "http://" & webpage))
+            Else
+                System.Diagnostics.Process.Start(webpage)
+            End If
         Catch ex As Exception
             ShowError(ex, "OpenWebSite")
         End Try
@@ -1065,10 +1070,12 @@ Module CommonMod
             Else
                 mon = Val(Left(fExpDate, InStr(fExpDate, "/") - 1))
                 n = Val(Mid(fExpDate, InStr(fExpDate, "/") + 1, InStrRev(fExpDate, "/") - InStr(fExpDate, "/")))
+                yr = Val(Mid(fExpDate, InStrRev(fExpDate, "/") + 1))
                 expired = 1 'assume unless
                 If mon = Month(Now) And n >= VB.Day(Now) Then expired = 0
                 If mon > 1 And mon = (Month(Now) + 1) And n <= (VB.Day(Now)) Then expired = 0
                 If mon = 1 And Month(Now) = 12 And n <= (VB.Day(Now)) Then expired = 0
+                If yr < Year(Now) Then expired = 1
                 If expired = 1 Then
                     regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\QuareNo\InfoSafe")
                     If regKey IsNot Nothing Then

@@ -77,3 +77,11 @@ CREATE TABLE InfoSafeReg (
     [Key] TEXT,
     UserName TEXT
 );
+
+-- The password generator's settings (frmPasswordGen), as save_pref writes them.
+INSERT INTO InfoSafePrefs (REC_ID,REC_STATUS,[Key],PrefStr) VALUES
+    (0,8,'pwgen_length','8'),
+    (0,8,'pwgen_lower','1'),
+    (0,8,'pwgen_upper','1'),
+    (0,8,'pwgen_num','1'),
+    (0,8,'pwgen_punct','0');

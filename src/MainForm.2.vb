@@ -100,14 +100,14 @@ Partial Friend Class MainForm
         findText = SearchText(index)
         If SearchField(index) = "Category" Then
             If SearchType(index) = "Equals" Then
-                If Category = findText Then doit = True
+                If Category.ToLower() = findText Then doit = True
             Else
-                If (Category.IndexOf(findText)) >= 0 Then doit = True
+                If (Category.ToLower().IndexOf(findText)) >= 0 Then doit = True
             End If
         Else
             If SearchType(index) = "Equals" Then
                 ' findText is compared with lowercased text, so a match here needs findText
-                ' already in lower case. The Category branch above compares without changing case.
+                ' already in lower case, as in the Category branch above.
                 If Category.ToLower() = findText Or field0.ToLower() = findText Or decode(field1).ToLower() = findText Or decode(field2).ToLower() = findText Or decode(field3).ToLower() = findText Or decode(field4).ToLower() = findText Or decode(field5).ToLower() = findText Or decode(field6).ToLower() = findText _
                 Or decode(field7).ToLower() = findText Or decode(field8).ToLower() = findText Or decode(field9).ToLower() = findText Or decode(field10).ToLower() = findText Or decode(field11).ToLower() = findText Or decode(field12).ToLower() = findText Or decode(field13).ToLower() = findText _
                 Or decode(field14).ToLower() = findText Or decode(field15).ToLower() = findText Or decode(field16).ToLower() = findText Or decode(field17).ToLower() = findText Or decode(field18).ToLower() = findText Or decode(field19).ToLower() = findText Then doit = True
@@ -157,12 +157,12 @@ Partial Friend Class MainForm
 
                         'search each row
                         If SearchOperator = " OR " Then 'at least one is true
-                            ' Or and And do not short-circuit in VB, so both search terms are
-                            ' evaluated for every row. Only columns 3 to 23 are passed, so the
+                            ' The second term is tested only when it has text: an empty text
+                            ' is found in anything. Only columns 3 to 23 are passed, so the
                             ' last four label/value columns are never searched.
                             If searchSingle(0, rs(4).ToString, rs(3).ToString, rs(5).ToString, rs(6).ToString, rs(7).ToString, rs(8).ToString, rs(9).ToString, rs(10).ToString, rs(11).ToString, rs(12).ToString, rs(13).ToString, rs(14).ToString, rs(15).ToString, rs(16).ToString, rs(17).ToString, rs(18).ToString, _
-                    rs(19).ToString, rs(20).ToString, rs(21).ToString, rs(22).ToString, rs(23).ToString) Or searchSingle(1, rs(4).ToString, rs(3).ToString, rs(5).ToString, rs(6).ToString, rs(7).ToString, rs(8).ToString, rs(9).ToString, rs(10).ToString, rs(11).ToString, rs(12).ToString, rs(13).ToString, rs(14).ToString, rs(15).ToString, rs(16).ToString, rs(17).ToString, rs(18).ToString, _
-                     rs(19).ToString, rs(20).ToString, rs(21).ToString, rs(22).ToString, rs(23).ToString) Then dosearch = True
+                    rs(19).ToString, rs(20).ToString, rs(21).ToString, rs(22).ToString, rs(23).ToString) Or (SearchText(1) <> "" AndAlso searchSingle(1, rs(4).ToString, rs(3).ToString, rs(5).ToString, rs(6).ToString, rs(7).ToString, rs(8).ToString, rs(9).ToString, rs(10).ToString, rs(11).ToString, rs(12).ToString, rs(13).ToString, rs(14).ToString, rs(15).ToString, rs(16).ToString, rs(17).ToString, rs(18).ToString, _
+                     rs(19).ToString, rs(20).ToString, rs(21).ToString, rs(22).ToString, rs(23).ToString)) Then dosearch = True
                         Else  'both must be true
                             If searchSingle(0, rs(4).ToString, rs(3).ToString, rs(5).ToString, rs(6).ToString, rs(7).ToString, rs(8).ToString, rs(9).ToString, rs(10).ToString, rs(11).ToString, rs(12).ToString, rs(13).ToString, rs(14).ToString, rs(15).ToString, rs(16).ToString, rs(17).ToString, rs(18).ToString, _
                     rs(19).ToString, rs(20).ToString, rs(21).ToString, rs(22).ToString, rs(23).ToString) And searchSingle(1, rs(4).ToString, rs(3).ToString, rs(5).ToString, rs(6).ToString, rs(7).ToString, rs(8).ToString, rs(9).ToString, rs(10).ToString, rs(11).ToString, rs(12).ToString, rs(13).ToString, rs(14).ToString, rs(15).ToString, rs(16).ToString, rs(17).ToString, rs(18).ToString, _
@@ -464,16 +464,18 @@ Partial Friend Class MainForm
         Dim intIndex As Integer
         Try
             intIndex = gridMain.RowSel
-            ' Only an add is undone, by reloading the selected grid row; after an edit the typed
-            ' text stays in the fields.
-            If ptMode = "Add" Then
+            ' An add or an edit is undone by reloading the selected grid row; with no row listed
+            ' the fields are cleared.
+            If intIndex > 0 And gridMain.Rows.Count > 1 Then
                 ShowFields(gridMain.GetData(gridMain.RowSel, 2))
+            Else
+                clearFields()
             End If
             ' ChangeMode does not overwrite ptMode while it is "Add", so ptMode is reset directly
             ' afterwards.
             ChangeMode("Clear")
             ptMode = ""
-            If gridMain.Rows.Count > 0 Then
+            If intIndex > 0 And gridMain.Rows.Count > 1 Then
                 gridMain.Rows.Item(intIndex).Selected = True
                 gridMain.RowSel = intIndex
             End If

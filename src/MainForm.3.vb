@@ -89,7 +89,9 @@ Partial Friend Class MainForm
 				' Status 8 is one of the values the status check further down leaves alone, so
 				' this record is not turned into status 4.
 				tempStatus = 8
-				
+			End If
+			
+			If ptMode = "Add" Then
 				'** Must confirm key is unique in database as well - if not, add sequential number to key
 				cmd.CommandText = "SELECT * FROM InfoSafeMain WHERE [Key]='" & Replace(tempKey, "'", "''") & "'"
 				copy_record = cmd.ExecuteReader()
@@ -158,6 +160,8 @@ Partial Friend Class MainForm
 			Else
 				
 				ptMode = ""
+				gridMain.SetData(gridMain.RowSel, 1, tempCat)
+				SaveOldVars()
 				gridMain.Focus()
 				
 			End If
@@ -451,6 +455,7 @@ Partial Friend Class MainForm
 	
 	Public Sub mnuPreferences_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPreferences.Click
 		frmPreferences.ShowDialog()
+		frmPreferences.Dispose()
 	End Sub
 	
 	Public Sub mnuPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPrint.Click

@@ -72,8 +72,9 @@ Partial Friend Class MainForm
             ' have called ChangeMode("Edit").
             SaveOldVars()
             ' Clear comes last so that it overrides any Edit switch raised while the row was being
-            ' loaded.
+            ' loaded; an unsaved add is left, as Cancel leaves it.
             ChangeMode("Clear")
+            ptMode = ""
 
         Catch ex As Exception
             ShowError(ex, "gridMain_SelChange")

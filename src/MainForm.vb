@@ -48,14 +48,15 @@ Partial Friend Class MainForm
 	'called by the Generate password menu item 11/2/05
 	Public Sub mnuGenPW_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuGenPW.Click
 		
+		' The box the caret is in now: its LostFocus clears last_obj while the dialog is open.
+		Dim box As Control = last_obj
 		'call password generator screen 11/2/08
 		frmPasswordGen.ShowDialog()
 		
-		' Whatever text is on the clipboard after the dialog closes goes into the last box, even
-		' if nothing was generated.
-		If Not last_obj Is Nothing Then
+		' focused_idx is 111 only after OK with a generated password.
+		If Not box Is Nothing And focused_idx = 111 Then
 			'put generated password back into text box 11/2/08
-			last_obj.Text = My.Computer.Clipboard.GetText()
+			box.Text = My.Computer.Clipboard.GetText()
 		End If
 	End Sub
 	
@@ -279,22 +280,20 @@ Partial Friend Class MainForm
 			'load list of field names into combo boxes 8/15/08
 			cmd.CommandText = "SELECT * FROM InfoSafeField WHERE REC_STATUS <> 2"
 			rdr_f = cmd.ExecuteReader
-			' The lists are cleared only when rows come back, so an empty table leaves the old
-			' items in place.
+			cboField0.Items.Clear()
+			cboField1.Items.Clear()
+			cboField2.Items.Clear()
+			cboField3.Items.Clear()
+			cboField4.Items.Clear()
+			cboField5.Items.Clear()
+			cboField6.Items.Clear()
+			cboField7.Items.Clear()
+			cboField8.Items.Clear()
+			cboField9.Items.Clear()
+			cboField10.Items.Clear()
+			cboField11.Items.Clear()
 			If rdr_f.HasRows = True Then
 				'if any rows were returned
-				cboField0.Items.Clear()
-				cboField1.Items.Clear()
-				cboField2.Items.Clear()
-				cboField3.Items.Clear()
-				cboField4.Items.Clear()
-				cboField5.Items.Clear()
-				cboField6.Items.Clear()
-				cboField7.Items.Clear()
-				cboField8.Items.Clear()
-				cboField9.Items.Clear()
-				cboField10.Items.Clear()
-				cboField11.Items.Clear()
 				While rdr_f.Read
 					' Column 3 supplies the name shown, and every field box gets the same list.
 					cboField0.Items.Add(rdr_f(3))
@@ -319,13 +318,13 @@ Partial Friend Class MainForm
 			'load list of categories into combo boxes 8/15/08
 			cmd.CommandText = "SELECT * FROM InfoSafeCat WHERE REC_STATUS <> 2"
 			rdr_c = cmd.ExecuteReader
+			cboCat.Items.Clear()
+			cboFilter.Items.Clear()
+			' "All Categories" goes in first, so it always sits at index 0, ahead of the real
+			' categories.
+			cboFilter.Items.Add("All Categories")
 			If rdr_c.HasRows = True Then
 				'if any rows were returned
-				cboCat.Items.Clear()
-				cboFilter.Items.Clear()
-				' "All Categories" goes in first, so it always sits at index 0, ahead of the real
-				' categories.
-				cboFilter.Items.Add("All Categories")
 				While rdr_c.Read
 					cboCat.Items.Add(rdr_c(3))
 					cboFilter.Items.Add(rdr_c(3))

@@ -90,7 +90,6 @@ Friend Class frmExport
             Dim X As Integer
             Dim i As Integer
             Dim response As Integer
-            Dim numtoexport As Integer
             Dim fieldstring As String
             Dim catstring As String
 
@@ -413,6 +412,7 @@ Friend Class frmExport
         Try
             Dim i As Integer
 
+            lstFieldsAvailable.Items.Clear()
             lstFieldsAvailable.Items.Add("Category")
             ' This gives 25 entries in total: Category plus a Label and a Data entry for each of
             ' 12 fields.

@@ -42,6 +42,8 @@ Friend Class frmImport
 	''' is Off, the String calls on it are late bound.
 	''' </summary>
 	Dim import_file As Object
+    ' The old version's files, written on Windows in code page 1252.
+    Dim oldFile As IO.StreamReader
     Dim ConfigKeyOld As String
 	
 	'add variables
@@ -59,7 +61,7 @@ Friend Class frmImport
 	Public Sub StartAdd(ByVal filen As Int32)
 		If optFormatOldVersion.Checked = True Then
 			'read the next line of the old data file
-			import_file = LineInput(filen)
+			import_file = oldFile.ReadLine()
 		End If
 		'add to array
 		add_key = ""
@@ -78,11 +80,11 @@ Friend Class frmImport
 		Dim t2 As Integer
 		
 		If add_array(3) <> "" Then
-            add_array(3).TrimEnd(CChar(":"))
+            add_array(3) = add_array(3).TrimEnd(CChar(":"))
 		End If
 		For t2 = 4 To 20 Step 2
 			If add_array(t2) <> "" Then
-                add_array(t2).TrimEnd(CChar(":"))
+                add_array(t2) = add_array(t2).TrimEnd(CChar(":"))
 			End If
 		Next t2
 		'make sure each field is within maximum length
@@ -193,7 +195,7 @@ Friend Class frmImport
 		Try
             Dim upTo As String = ""
             'check for any errors
-            If lblFilename.Text = "No File Selected" Then
+            If lblFilename.Text = "No file selected" Then
                 result = CInt(MsgBox("Please select a file.", MsgBoxStyle.OkOnly, "No File Selected"))
                 Exit Sub
             End If
@@ -227,10 +229,11 @@ Friend Class frmImport
 
             filen = FreeFile()
             Dim tx As Integer, ty As Integer
-            FileOpen(filen, lblFilename.Text, OpenMode.Input)
+            oldFile = If(optFormatOldVersion.Checked, New IO.StreamReader(lblFilename.Text, System.Text.Encoding.GetEncoding(1252)), Nothing)
+            If oldFile Is Nothing Then FileOpen(filen, lblFilename.Text, OpenMode.Input)
             num_imported = 0
             lblCount.Visible = True
-            While Not EOF(filen)
+            While Not If(oldFile Is Nothing, EOF(filen), oldFile.EndOfStream)
                 ' In CSV mode the inner loop reads to end of file, so this count is checked once
                 ' before that loop. In old-version mode it is checked before each line.
                 If InstallType = "Palm" Then
@@ -482,6 +485,7 @@ Friend Class frmImport
             ' validation message. So the dialog always closes and the password overlay is always
             ' reset.
             build_array_overlay(currPW)
+            If oldFile IsNot Nothing Then oldFile.Close()
             cmdImport.Visible = True
             cmdFileName.Visible = True
             lblCount.Text = ""
@@ -698,12 +702,12 @@ Friend Class frmImport
                 If result = CInt(MsgBoxResult.Yes) Then
                     filen = FreeFile()
 
-                    FileOpen(CInt(filen), fn, OpenMode.Input)
+                    oldFile = New IO.StreamReader(fn, System.Text.Encoding.GetEncoding(1252))
                     num_imported = 0
                     lblCount.Visible = True
 
-                    While Not EOF(filen)
-                        import_file = LineInput(CInt(filen))
+                    While Not oldFile.EndOfStream
+                        import_file = oldFile.ReadLine()
                         ' Besides comment and short lines, lines with "0x0002" at character 12 are
                         ' skipped.
                         If Not (Mid(CStr(import_file), 1, 1) = "#") And Len(import_file) > 3 And Not (Mid(CStr(import_file), 12, 6) = "0x0002") Then
@@ -741,7 +745,7 @@ Friend Class frmImport
                             lblCount.Refresh()
                         End If
                     End While
-                    FileClose(CInt(filen))
+                    oldFile.Close()
                     lblCount.Text = "Importing " & filetype & ": " & Str(num_imported) & " (DONE)"
                     lblCount.Refresh()
                 End If

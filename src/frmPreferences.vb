@@ -51,6 +51,7 @@ Friend Class frmPreferences
             delatt = CInt(txtAttempts.Text)
             destatt = CInt(txtDestroy.Text)
             lockmin = CInt(txtLock.Text)
+            MainForm.cmpIdleTimer.SystemInterval = lockmin * 60 * 1000
 
             ' The index order must match the cboSyncMode item list: 0 normal, 1 PC overwrites, 2
             ' handheld overwrites, 3 disabled.

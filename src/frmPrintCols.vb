@@ -44,6 +44,8 @@ Friend Class frmPrintCols
         Try
 
             'Add the categories, 12 label names, and 12 corresponding data names
+            lstFieldsAvailable.Items.Clear()
+            lstFieldsSelected.Items.Clear()
             lstFieldsAvailable.Items.Add("Category")
             For i As Integer = 0 To 11
                 lstFieldsAvailable.Items.Add("Field " & Format(i + 1, "#0") & " Label")

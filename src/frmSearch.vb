@@ -92,10 +92,10 @@ Friend Class frmSearch
 				Next j
 			Next i
 			
-			' The Finally block still closes the dialog here, and SearchOperator keeps whatever
-			' value it had before.
+			' The Finally block still closes the dialog here, and no search runs.
 			If SearchText(0) = "" Then
 				MsgBox("No text to search for was entered.  Try again.", MsgBoxStyle.Exclamation, "Search")
+				SearchOperator = "cancel"
 			Else
 				If optAnd.Checked = True Then
 					SearchOperator = " AND "

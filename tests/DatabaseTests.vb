@@ -35,7 +35,7 @@ Public Class DatabaseTests
     <Fact>
     Public Sub TemplateHasMasterListsAndNoRecords()
         Assert.Equal(0, CommonMod.count_records("InfoSafeMain"))
-        Assert.Equal(0, CommonMod.count_records("InfoSafePrefs"))
+        Assert.Equal("8", CommonMod.get_pref("InfoSafePrefs", "pwgen_length"))
         Assert.True(CommonMod.count_records("InfoSafeCat") > 0)
         Assert.Equal("Unfiled", CommonMod.CheckForDupe("Unfiled", "InfoSafeMain"))
         Assert.Equal("Unfiled#2", CommonMod.CheckForDupe("Unfiled", "InfoSafeCat"))
@@ -104,6 +104,6 @@ Public Class DatabaseTests
         Assert.Equal("5", CommonMod.get_pref("InfoSafePrefs", "lock"))
         CommonMod.save_pref("InfoSafePrefs", "lock", "5", "it's 10")
         Assert.Equal("it's 10", CommonMod.get_pref("InfoSafePrefs", "lock"))
-        Assert.Equal(1, CommonMod.count_records("InfoSafePrefs"))
+        Assert.Equal(6, CommonMod.count_records("InfoSafePrefs"))
     End Sub
 End Class

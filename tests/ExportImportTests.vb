@@ -40,3 +40,35 @@ Public Class ExportImportTests
         Assert.Equal("12345", Module1.decode(RecordValues("Value1").Single()))
     End Sub
 End Class
+
+' An older version's main file, written on Windows in code page 1252 with its own password.
+Public Class OldVersionImportTests
+    <Fact>
+    Public Sub OldMainFileImportsItsRecordDecodedWithTheOldPassword()
+        Dim dir As String = FreshDataFolder()
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        Module1.build_array_overlay("old pw")
+        Dim values As New List(Of String)({"Credit Cards", "Card Name", "Name on Card:", "Jörg Müller"})
+        values.AddRange(Enumerable.Repeat("", 18))
+        Dim line As String = "1,0,""amex"",""Amex"",""" & String.Join(""",""", values.Select(Function(v) Module1.encode(v))) & """"
+        Module1.build_array_overlay("")
+        File.WriteAllBytes(dir & "InfoSafeMain.cdb", Text.Encoding.GetEncoding(1252).GetBytes("1,0,""þþwifs software parameter1"",""x""" & vbCrLf & line & vbCrLf))
+
+        InDialog("frmImport") = Sub(f)
+                                     Dim import As InfoSafePlus.frmImport = CType(f, InfoSafePlus.frmImport)
+                                     import.optFormatOldVersion.Checked = True
+                                     import.lblFilename.Text = dir & "InfoSafeMain.cdb"
+                                     import.cmdImport.PerformClick()
+                                 End Sub
+        InDialog("Form") = Sub(f)
+                               f.Controls.OfType(Of TextBox).Single().Text = "old pw"
+                               f.AcceptButton.PerformClick()
+                           End Sub
+        Answering(Sub() main.mnuImport.PerformClick())
+
+        Assert.Equal("Amex", main.txtValue0.Text)
+        Assert.Equal("Credit Cards", main.cboCat.Text)
+        Assert.Equal("Name on Card", main.cboField1.Text)
+        Assert.Equal("Jörg Müller", main.txtValue1.Text)
+    End Sub
+End Class

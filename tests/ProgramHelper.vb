@@ -42,6 +42,10 @@ Friend Module ProgramHelper
                 prompt.cmdOK.PerformClick()
             ElseIf TypeOf f Is InfoSafePlus.frmNag Then
                 f.Close()
+            ElseIf InDialog.ContainsKey(f.GetType().Name) Then
+                Dim act As Action(Of Form) = InDialog(f.GetType().Name)
+                InDialog.Remove(f.GetType().Name)
+                f.BeginInvoke(act, f)
             ElseIf f.GetType().Name.Contains("MessageBox") Then
                 Dim answer As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" Or b.Text.Replace("&", "") = "OK")
                 If answer Is Nothing Then f.Close() Else answer.PerformClick()
@@ -71,9 +75,12 @@ Friend Module ProgramHelper
         CommonMod.con.Close()
     End Sub
 
-    Friend Function RecordValues(ByVal column As String) As List(Of String)
+    ' What a user does in a window of that type the next time it opens, after its Load.
+    Friend ReadOnly InDialog As New Dictionary(Of String, Action(Of Form))
+
+    Friend Function RecordValues(ByVal column As String, Optional ByVal table As String = "InfoSafeMain") As List(Of String)
         Dim values As New List(Of String)
-        CommonMod.cmd.CommandText = "SELECT " & column & " FROM InfoSafeMain ORDER BY [Key]"
+        CommonMod.cmd.CommandText = "SELECT " & column & " FROM " & table & " ORDER BY [Key]"
         Dim rs = CommonMod.cmd.ExecuteReader()
         While rs.Read()
             values.Add(rs.GetString(0))

@@ -1,0 +1,113 @@
+' Dialogs as the menus open them, each opened more than once.
+Public Class DialogTests
+    <Fact>
+    Public Sub PrintColumnsReopenWithTheSavedColumnsOnce()
+        SaveRecords(FreshDataFolder(), "Alpha")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        Dim available As New List(Of Integer)
+        Dim selected As New List(Of String)
+        For Each print As Boolean In {True, False}
+            InDialog("frmPrintOptions") = Sub(f)
+                                               Dim options As InfoSafePlus.frmPrintOptions = CType(f, InfoSafePlus.frmPrintOptions)
+                                               options.optPrintList.Checked = True
+                                               options.cmdPrint.PerformClick()
+                                           End Sub
+            InDialog("frmPrintCols") = Sub(f)
+                                            Dim cols As InfoSafePlus.frmPrintCols = CType(f, InfoSafePlus.frmPrintCols)
+                                            available.Add(cols.lstFieldsAvailable.Items.Count)
+                                            selected = cols.lstFieldsSelected.Items.Cast(Of String).ToList()
+                                            cols.lstFieldsSelected.Items.Clear()
+                                            cols.lstFieldsSelected.Items.Add("Field 1 Data")
+                                            If print Then cols.cmdPrint.PerformClick() Else cols.Close()
+                                        End Sub
+            InDialog("PrintPreview") = Sub(f) f.Close()
+            Answering(Sub() main.mnuPrint.PerformClick())
+        Next
+
+        Assert.Equal({25, 25}, available)
+        Assert.Equal({"Field 1 Data"}, selected)
+    End Sub
+
+    <Fact>
+    Public Sub ExportReopensWithOneFieldListAndCountsOnlyItsOwnRecords()
+        SaveRecords(FreshDataFolder(), "Alpha", "Beta")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "isp-" & Guid.NewGuid().ToString("N") & ".csv")
+        Dim available As New List(Of Integer)
+        Dim counts As New List(Of String)
+        For i As Integer = 1 To 2
+            InDialog("frmExport") = Sub(f)
+                                         Dim export As InfoSafePlus.frmExport = CType(f, InfoSafePlus.frmExport)
+                                         available.Add(export.lstFieldsAvailable.Items.Count)
+                                         export.lblFilename.Text = csv
+                                         export.optCSV.Checked = True
+                                         export.lstFieldsSelected.Items.Clear()
+                                         export.lstFieldsSelected.Items.Add("Field 1 Data")
+                                         export.optExportAll.Checked = True
+                                         export.cmdExport.PerformClick()
+                                         counts.Add(Trim(export.lblNum.Text))
+                                     End Sub
+            Answering(Sub() main.mnuExport.PerformClick())
+        Next
+
+        Assert.Equal({25, 25}, available)
+        Assert.Equal({"2", "2"}, counts)
+    End Sub
+
+    <Fact>
+    Public Sub PreferencesRefuseAnOutOfRangeValueAndReopenWithTheStoredOnes()
+        SaveRecords(FreshDataFolder(), "Alpha")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        Dim shown As New List(Of String)
+        For Each delay As String In {"1", "2", Nothing}
+            InDialog("frmPreferences") = Sub(f)
+                                              Dim prefs As InfoSafePlus.frmPreferences = CType(f, InfoSafePlus.frmPreferences)
+                                              shown.Add(prefs.txtDelay.Text)
+                                              If delay Is Nothing Then prefs.cmdCancel.PerformClick() : Return
+                                              prefs.txtDelay.Text = delay
+                                              prefs.txtLock.Text = "2"
+                                              prefs.cmdSave.PerformClick()
+                                          End Sub
+            Answering(Sub() main.mnuPreferences.PerformClick())
+            If delay = "1" Then Assert.Equal("", CommonMod.get_pref("InfoSafePrefs", "delsec"))
+        Next
+
+        Assert.Equal({"10", "10", "2"}, shown)
+        Assert.Equal("2", CommonMod.get_pref("InfoSafePrefs", "lock"))
+        Assert.Equal(2 * 60 * 1000, main.cmpIdleTimer.SystemInterval)
+    End Sub
+
+    <Fact>
+    Public Sub GeneratedPasswordLandsInTheBoxTheCaretWasIn()
+        SaveRecords(FreshDataFolder(), "Alpha")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        main.Activate()
+        main.txtValue2.Focus()
+        Application.DoEvents()
+        Dim generated As String = ""
+        InDialog("frmPasswordGen") = Sub(f)
+                                          Dim gen As InfoSafePlus.frmPasswordGen = CType(f, InfoSafePlus.frmPasswordGen)
+                                          gen.cmdGenPW.PerformClick()
+                                          generated = gen.txtPWGen.Text
+                                          gen.cmdSave.PerformClick()
+                                      End Sub
+        Answering(Sub() main.mnuGenPW.PerformClick())
+
+        Assert.Equal(8, generated.Length)
+        Assert.Equal(generated, main.txtValue2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ClearListEmptiesTheMainWindowsCategoryBoxes()
+        SaveRecords(FreshDataFolder(), "Alpha")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        InDialog("frmMasterCat") = Sub(f)
+                                        CType(f, InfoSafePlus.frmMasterCat).mnuClearList.PerformClick()
+                                        f.Close()
+                                    End Sub
+        Answering(Sub() main.mnuCat.PerformClick())
+
+        Assert.Empty(main.cboCat.Items)
+        Assert.Equal({"All Categories"}, main.cboFilter.Items.Cast(Of String))
+    End Sub
+End Class
