@@ -69,6 +69,9 @@ Friend Module ProgramHelper
         CommonMod.dataPath = dir
         CommonMod.setup_conn()
         Module1.build_array_overlay("")
+        For i As Integer = 0 To 8 ' as MainForm_Load sets it, for a first test that saves before any start
+            Module1.array_xor(i) = Asc(Mid("<XOR_KEY>", i + 1, 1))
+        Next
         For Each title As String In titles
             Module1.save_record("add", 0, 0, Module1.CreateKey(title), title, "Bank Accounts", "Bank", "Account Number", "12345", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "", "")
         Next
