@@ -81,4 +81,35 @@ Friend Module ProgramHelper
         rs.Close()
         Return values
     End Function
+
+    ' Runs a step as Answering does and returns the text of each message box it answered.
+    Friend Function MessagesAnswered(ByVal stepToRun As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim textField As Reflection.FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", Reflection.BindingFlags.NonPublic).GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using closer As New Timer()
+            closer.Interval = 200
+            AddHandler closer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType() Is textField.DeclaringType).ToArray()
+                                            texts.Add(CStr(textField.GetValue(f)))
+                                        Next
+                                        AnswerDialogs()
+                                    End Sub
+            closer.Start()
+            stepToRun()
+            Application.DoEvents()
+        End Using
+        Return texts
+    End Function
+
+    ' StartMainForm with no earlier start's single-instance mutex left: check_single_instance
+    ' leaves its Mutex to the garbage collector, and while that still lives a start in this
+    ' process says "A previous instance" and Ends. Collecting after the start frees the next one.
+    Friend Function StartMainFormAsOnlyInstance() As InfoSafePlus.MainForm
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Return main
+    End Function
 End Module
