@@ -22,8 +22,12 @@ Friend Module ProgramHelper
     End Function
 
     ' Runs MainForm_Load through Show; the evaluation notice is answered with OK as a user would.
+    ' check_single_instance leaves its Mutex to the garbage collector; while an earlier start's
+    ' still lives, a start in this process says "A previous instance" and Ends: it is collected first.
     Friend Function StartMainForm() As InfoSafePlus.MainForm
         Forms.MainForm = Nothing
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Answering(Sub() Forms.MainForm.Show())
         Return Forms.MainForm
     End Function
@@ -90,5 +94,24 @@ Friend Module ProgramHelper
         End While
         rs.Close()
         Return values
+    End Function
+
+    ' Runs a step as Answering does and returns the text of each message box it answered.
+    Friend Function MessagesAnswered(ByVal stepToRun As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim textField As Reflection.FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", Reflection.BindingFlags.NonPublic).GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Using closer As New Timer()
+            closer.Interval = 200
+            AddHandler closer.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType() Is textField.DeclaringType).ToArray()
+                                            texts.Add(CStr(textField.GetValue(f)))
+                                        Next
+                                        AnswerDialogs()
+                                    End Sub
+            closer.Start()
+            stepToRun()
+            Application.DoEvents()
+        End Using
+        Return texts
     End Function
 End Module
