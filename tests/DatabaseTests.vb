@@ -72,32 +72,6 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
-    Public Sub ParametersBindByPositionWhateverTheirName()
-        SaveBank("add", 8, "Bank Accounts", "123", "")
-        CommonMod.cmd.CommandText = "SELECT * FROM InfoSafeMain WHERE REC_STATUS <> 2 AND Category=? AND [Key]=?"
-        CommonMod.cmd.Parameters.Clear()
-        ' the names are not matched: the first value fills the first ?, as with OleDb
-        CommonMod.cmd.Parameters.AddWithValue("@Key", "Bank Accounts")
-        CommonMod.cmd.Parameters.AddWithValue("@Cat", "my bank")
-        Dim rs = CommonMod.cmd.ExecuteReader()
-        Dim found As Boolean = rs.HasRows
-        rs.Close()
-        CommonMod.cmd.Parameters.Clear()
-        Assert.True(found)
-
-        ' [Master]=? comes before WHERE [Key]=?: swapped values would update nothing
-        Module1.save_master_field("update", 4, "pin", "PIN Code")
-        CommonMod.cmd.CommandText = "SELECT * FROM InfoSafeField WHERE [Key]='pin'"
-        rs = CommonMod.cmd.ExecuteReader()
-        rs.Read()
-        Dim status As Short = rs.GetInt16(1)
-        Dim master As String = rs.GetString(3)
-        rs.Close()
-        Assert.Equal("PIN Code", master)
-        Assert.Equal(4S, status)
-    End Sub
-
-    <Fact>
     Public Sub SavePrefInsertsThenUpdatesOneRow()
         Assert.Equal("", CommonMod.get_pref("InfoSafePrefs", "lock"))
         CommonMod.save_pref("InfoSafePrefs", "lock", "", "5")

@@ -97,6 +97,59 @@ Public Class RecordListTests
             Assert.Contains("InfoSafePlus.mdb", archive.Entries.Select(Function(e) e.FullName))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub RestoreReplacesTheDataWithTheBackupAndClosesTheProgram()
+        SaveRecords(FreshDataFolder(), "Alpha")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        CommonMod.backupPath = Path.Combine(Path.GetTempPath(), "isp-backup-" & Guid.NewGuid().ToString("N")) & "/"
+        Answering(Sub() main.mnuBackup.PerformClick())
+        Dim zip As String = Directory.GetFiles(CommonMod.backupPath, "InfoSafe-*.zip").Single()
+        ' A new data folder, named with "\" as the program names its own
+        Dim dir As String = FreshDataFolder().TrimEnd("/"c) & "\"
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\QuareNo\InfoSafe").SetValue("data_path", dir)
+        main = StartMainFormAgain()
+
+        Answering(Sub() main.mnuRestore.PerformClick(),
+                  Sub(f)
+                      If f.Text <> "Open" Then Return
+                      f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso Not c.Text.StartsWith("Zip")).Text = zip
+                      f.Controls.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
+                  End Sub)
+
+        Assert.True(main.IsDisposed)
+        CommonMod.setup_conn()
+        Assert.Equal(New String() {"Alpha"}, RecordValues("Value0"))
+    End Sub
+
+    <Fact>
+    Public Sub PrintOptionsReopenWithTheLastChoices()
+        SaveRecords(FreshDataFolder(), "Alpha")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        Answering(Sub() main.mnuPrint.PerformClick(),
+                  Sub(f)
+                      If TypeOf f Is InfoSafePlus.PrintPreview Then f.Close()
+                      Dim options As InfoSafePlus.frmPrintOptions = TryCast(f, InfoSafePlus.frmPrintOptions)
+                      If options Is Nothing Then Return
+                      options.optPrintSelected.Checked = True
+                      options.chkNewPage.Checked = True
+                      options.optPrintDetails.Checked = True
+                      options.txtFontSize.Text = "12"
+                      options.cmdPrint.PerformClick()
+                  End Sub)
+
+        ' The dialog is a new one now, as after a new start: its choices come from the settings file.
+        Dim kept As String = Nothing
+        Answering(Sub() main.mnuPrint.PerformClick(),
+                  Sub(f)
+                      Dim options As InfoSafePlus.frmPrintOptions = TryCast(f, InfoSafePlus.frmPrintOptions)
+                      If options Is Nothing Then Return
+                      kept = options.optPrintSelected.Checked & " " & options.chkNewPage.Checked & " " & options.optPrintDetails.Checked & " " & options.txtFontSize.Text
+                      options.Command1.PerformClick()
+                  End Sub)
+
+        Assert.Equal("True True True 12", kept)
+    End Sub
 End Class
 
 ' The master lists of field names and categories.
@@ -115,5 +168,57 @@ Public Class MasterListTests
         Forms.frmMasterCat = Nothing
         main.LoadCombos()
         Assert.Contains("Locker Code", main.cboField0.Items.Cast(Of Object).Select(Function(o) o.ToString()))
+    End Sub
+
+    <Fact>
+    Public Sub FieldNameEditedInTheMasterListIsRenamedInPlace()
+        FreshDataFolder()
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+
+        Answering(Sub() main.mnuField.PerformClick(),
+                  Sub(f)
+                      Dim master As InfoSafePlus.frmMasterCat = TryCast(f, InfoSafePlus.frmMasterCat)
+                      If master Is Nothing Then Return
+                      master.gridMaster.RowSel = master.gridMaster.FindRow("PIN", 1, 0, True)
+                      master.menuEdit.PerformClick()
+                      master.txtCat.Text = "Pin" ' the same key: the row is updated, not replaced
+                      master.cmdAdd.PerformClick()
+                      master.cmdSave.PerformClick()
+                  End Sub)
+
+        Dim names As IEnumerable(Of String) = main.cboField0.Items.Cast(Of Object).Select(Function(o) o.ToString())
+        Assert.Contains("Pin", names)
+        Assert.DoesNotContain("PIN", names)
+    End Sub
+
+    <Fact>
+    Public Sub CategoryAddedUpdatedCopiedAndDeletedInTheMasterListReachesTheCategoryBox()
+        FreshDataFolder()
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+
+        Answering(Sub() main.mnuCat.PerformClick(),
+                  Sub(f)
+                      Dim master As InfoSafePlus.frmMasterCat = TryCast(f, InfoSafePlus.frmMasterCat)
+                      If master Is Nothing Then Return
+                      master.txtCat.Text = "Gym Locker"
+                      master.cboField1.Text = "Title"
+                      master.cboField2.Text = "PIN"
+                      master.cmdAdd.PerformClick()
+                      master.menuEdit.PerformClick()
+                      master.cboField2.Text = "Password"
+                      master.cmdAdd.PerformClick()
+                      master.btnCopyCat.PerformClick()
+                      master.cmdAdd.PerformClick()
+                      master.gridMaster.RowSel = master.gridMaster.FindRow("Gym Locker", 1, 0, True)
+                      master.menuDelete.PerformClick()
+                      master.cmdSave.PerformClick()
+                  End Sub)
+
+        Dim cats As IEnumerable(Of String) = main.cboCat.Items.Cast(Of Object).Select(Function(o) o.ToString())
+        Assert.Contains("Gym Locker - Copy", cats)
+        Assert.DoesNotContain("Gym Locker", cats)
+        main.mnuAddNew.PerformClick()
+        main.cboCat.Text = "Gym Locker - Copy"
+        Assert.Equal("Title Password", main.cboField0.Text & " " & main.cboField1.Text)
     End Sub
 End Class

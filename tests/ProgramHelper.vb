@@ -81,4 +81,54 @@ Friend Module ProgramHelper
         rs.Close()
         Return values
     End Function
+
+    ' MainForm_Load sets the record encoding up: records that SaveRecords wrote before the first
+    ' start of a run would be encoded otherwise than the program reads them. So the run starts
+    ' the program once before any test uses this module.
+    Sub New()
+        FreshDataFolder()
+        StartMainForm()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+
+    ' StartMainForm once more in this process. The mutex of check_single_instance is left to the
+    ' collector; were it still there, the start would take itself for a second instance and end.
+    Friend Function StartMainFormAgain() As InfoSafePlus.MainForm
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        Return StartMainForm()
+    End Function
+
+    ' As Answering, and each window that opens is handed once to drive, through its message queue
+    ' so that the windows it opens in turn are still driven and answered. A failure in drive
+    ' closes that dialog and fails the step.
+    Friend Sub Answering(ByVal stepToRun As Action, ByVal drive As Action(Of Form))
+        Dim driven As New List(Of Form)
+        Dim failure As Exception = Nothing
+        Using driver As New Timer()
+            driver.Interval = 100
+            AddHandler driver.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).Except(driven).ToArray()
+                                            driven.Add(f)
+                                            f.BeginInvoke(Sub()
+                                                              Try
+                                                                  drive(f)
+                                                              Catch ex As Exception
+                                                                  failure = ex
+                                                                  If f.Modal Then f.Close()
+                                                              End Try
+                                                          End Sub)
+                                        Next
+                                    End Sub
+            driver.Start()
+            Answering(stepToRun)
+        End Using
+        ' The dialogs closed by now are disposed: left to the finalizer at the end of the run,
+        ' Mono's Form.Dispose lays out their owner with fonts already finalized, and fails.
+        For Each f As Form In driven.Except(Application.OpenForms.Cast(Of Form)).ToArray()
+            f.Dispose()
+        Next
+        If failure IsNot Nothing Then Throw New InvalidOperationException("A dialog could not be driven", failure)
+    End Sub
 End Module
