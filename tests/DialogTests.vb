@@ -7,21 +7,23 @@ Public Class DialogTests
         Dim available As New List(Of Integer)
         Dim selected As New List(Of String)
         For Each print As Boolean In {True, False}
-            InDialog("frmPrintOptions") = Sub(f)
-                                               Dim options As InfoSafePlus.frmPrintOptions = CType(f, InfoSafePlus.frmPrintOptions)
-                                               options.optPrintList.Checked = True
-                                               options.cmdPrint.PerformClick()
-                                           End Sub
-            InDialog("frmPrintCols") = Sub(f)
-                                            Dim cols As InfoSafePlus.frmPrintCols = CType(f, InfoSafePlus.frmPrintCols)
-                                            available.Add(cols.lstFieldsAvailable.Items.Count)
-                                            selected = cols.lstFieldsSelected.Items.Cast(Of String).ToList()
-                                            cols.lstFieldsSelected.Items.Clear()
-                                            cols.lstFieldsSelected.Items.Add("Field 1 Data")
-                                            If print Then cols.cmdPrint.PerformClick() Else cols.Close()
-                                        End Sub
-            InDialog("PrintPreview") = Sub(f) f.Close()
-            Answering(Sub() main.mnuPrint.PerformClick())
+            Answering(Sub() main.mnuPrint.PerformClick(),
+                      Sub(f)
+                          If TypeOf f Is InfoSafePlus.frmPrintOptions Then
+                              Dim options As InfoSafePlus.frmPrintOptions = CType(f, InfoSafePlus.frmPrintOptions)
+                              options.optPrintList.Checked = True
+                              options.cmdPrint.PerformClick()
+                          ElseIf TypeOf f Is InfoSafePlus.frmPrintCols Then
+                              Dim cols As InfoSafePlus.frmPrintCols = CType(f, InfoSafePlus.frmPrintCols)
+                              available.Add(cols.lstFieldsAvailable.Items.Count)
+                              selected = cols.lstFieldsSelected.Items.Cast(Of String).ToList()
+                              cols.lstFieldsSelected.Items.Clear()
+                              cols.lstFieldsSelected.Items.Add("Field 1 Data")
+                              If print Then cols.cmdPrint.PerformClick() Else cols.Close()
+                          ElseIf TypeOf f Is InfoSafePlus.PrintPreview Then
+                              f.Close()
+                          End If
+                      End Sub)
         Next
 
         Assert.Equal({25, 25}, available)
@@ -36,18 +38,19 @@ Public Class DialogTests
         Dim available As New List(Of Integer)
         Dim counts As New List(Of String)
         For i As Integer = 1 To 2
-            InDialog("frmExport") = Sub(f)
-                                         Dim export As InfoSafePlus.frmExport = CType(f, InfoSafePlus.frmExport)
-                                         available.Add(export.lstFieldsAvailable.Items.Count)
-                                         export.lblFilename.Text = csv
-                                         export.optCSV.Checked = True
-                                         export.lstFieldsSelected.Items.Clear()
-                                         export.lstFieldsSelected.Items.Add("Field 1 Data")
-                                         export.optExportAll.Checked = True
-                                         export.cmdExport.PerformClick()
-                                         counts.Add(Trim(export.lblNum.Text))
-                                     End Sub
-            Answering(Sub() main.mnuExport.PerformClick())
+            Answering(Sub() main.mnuExport.PerformClick(),
+                      Sub(f)
+                          Dim export As InfoSafePlus.frmExport = TryCast(f, InfoSafePlus.frmExport)
+                          If export Is Nothing Then Return
+                          available.Add(export.lstFieldsAvailable.Items.Count)
+                          export.lblFilename.Text = csv
+                          export.optCSV.Checked = True
+                          export.lstFieldsSelected.Items.Clear()
+                          export.lstFieldsSelected.Items.Add("Field 1 Data")
+                          export.optExportAll.Checked = True
+                          export.cmdExport.PerformClick()
+                          counts.Add(Trim(export.lblNum.Text))
+                      End Sub)
         Next
 
         Assert.Equal({25, 25}, available)
@@ -60,15 +63,16 @@ Public Class DialogTests
         Dim main As InfoSafePlus.MainForm = StartMainForm()
         Dim shown As New List(Of String)
         For Each delay As String In {"1", "2", Nothing}
-            InDialog("frmPreferences") = Sub(f)
-                                              Dim prefs As InfoSafePlus.frmPreferences = CType(f, InfoSafePlus.frmPreferences)
-                                              shown.Add(prefs.txtDelay.Text)
-                                              If delay Is Nothing Then prefs.cmdCancel.PerformClick() : Return
-                                              prefs.txtDelay.Text = delay
-                                              prefs.txtLock.Text = "2"
-                                              prefs.cmdSave.PerformClick()
-                                          End Sub
-            Answering(Sub() main.mnuPreferences.PerformClick())
+            Answering(Sub() main.mnuPreferences.PerformClick(),
+                      Sub(f)
+                          Dim prefs As InfoSafePlus.frmPreferences = TryCast(f, InfoSafePlus.frmPreferences)
+                          If prefs Is Nothing Then Return
+                          shown.Add(prefs.txtDelay.Text)
+                          If delay Is Nothing Then prefs.cmdCancel.PerformClick() : Return
+                          prefs.txtDelay.Text = delay
+                          prefs.txtLock.Text = "2"
+                          prefs.cmdSave.PerformClick()
+                      End Sub)
             If delay = "1" Then Assert.Equal("", CommonMod.get_pref("InfoSafePrefs", "delsec"))
         Next
 
@@ -85,13 +89,14 @@ Public Class DialogTests
         main.txtValue2.Focus()
         Application.DoEvents()
         Dim generated As String = ""
-        InDialog("frmPasswordGen") = Sub(f)
-                                          Dim gen As InfoSafePlus.frmPasswordGen = CType(f, InfoSafePlus.frmPasswordGen)
-                                          gen.cmdGenPW.PerformClick()
-                                          generated = gen.txtPWGen.Text
-                                          gen.cmdSave.PerformClick()
-                                      End Sub
-        Answering(Sub() main.mnuGenPW.PerformClick())
+        Answering(Sub() main.mnuGenPW.PerformClick(),
+                  Sub(f)
+                      Dim gen As InfoSafePlus.frmPasswordGen = TryCast(f, InfoSafePlus.frmPasswordGen)
+                      If gen Is Nothing Then Return
+                      gen.cmdGenPW.PerformClick()
+                      generated = gen.txtPWGen.Text
+                      gen.cmdSave.PerformClick()
+                  End Sub)
 
         Assert.Equal(8, generated.Length)
         Assert.Equal(generated, main.txtValue2.Text)
@@ -101,11 +106,12 @@ Public Class DialogTests
     Public Sub ClearListEmptiesTheMainWindowsCategoryBoxes()
         SaveRecords(FreshDataFolder(), "Alpha")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
-        InDialog("frmMasterCat") = Sub(f)
-                                        CType(f, InfoSafePlus.frmMasterCat).mnuClearList.PerformClick()
-                                        f.Close()
-                                    End Sub
-        Answering(Sub() main.mnuCat.PerformClick())
+        Answering(Sub() main.mnuCat.PerformClick(),
+                  Sub(f)
+                      If Not TypeOf f Is InfoSafePlus.frmMasterCat Then Return
+                      CType(f, InfoSafePlus.frmMasterCat).mnuClearList.PerformClick()
+                      f.Close()
+                  End Sub)
 
         Assert.Empty(main.cboCat.Items)
         Assert.Equal({"All Categories"}, main.cboFilter.Items.Cast(Of String))

@@ -54,17 +54,18 @@ Public Class OldVersionImportTests
         Module1.build_array_overlay("")
         File.WriteAllBytes(dir & "InfoSafeMain.cdb", Text.Encoding.GetEncoding(1252).GetBytes("1,0,""þþwifs software parameter1"",""x""" & vbCrLf & line & vbCrLf))
 
-        InDialog("frmImport") = Sub(f)
-                                     Dim import As InfoSafePlus.frmImport = CType(f, InfoSafePlus.frmImport)
-                                     import.optFormatOldVersion.Checked = True
-                                     import.lblFilename.Text = dir & "InfoSafeMain.cdb"
-                                     import.cmdImport.PerformClick()
-                                 End Sub
-        InDialog("Form") = Sub(f)
-                               f.Controls.OfType(Of TextBox).Single().Text = "old pw"
-                               f.AcceptButton.PerformClick()
-                           End Sub
-        Answering(Sub() main.mnuImport.PerformClick())
+        Answering(Sub() main.mnuImport.PerformClick(),
+                  Sub(f)
+                      If TypeOf f Is InfoSafePlus.frmImport Then
+                          Dim import As InfoSafePlus.frmImport = CType(f, InfoSafePlus.frmImport)
+                          import.optFormatOldVersion.Checked = True
+                          import.lblFilename.Text = dir & "InfoSafeMain.cdb"
+                          import.cmdImport.PerformClick()
+                      ElseIf f.GetType() Is GetType(Form) Then ' the password's InputBox
+                          f.Controls.OfType(Of TextBox).Single().Text = "old pw"
+                          f.AcceptButton.PerformClick()
+                      End If
+                  End Sub)
 
         Assert.Equal("Amex", main.txtValue0.Text)
         Assert.Equal("Credit Cards", main.cboCat.Text)

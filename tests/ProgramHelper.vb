@@ -17,6 +17,7 @@ Friend Module ProgramHelper
         key.SetValue("data_path", dir)
         key.SetValue("install_type", "Win")
         CommonMod.con.Close()
+        CommonMod.expired = 0
         Module1.currPW = ""
         Return dir
     End Function
@@ -46,10 +47,6 @@ Friend Module ProgramHelper
                 prompt.cmdOK.PerformClick()
             ElseIf TypeOf f Is InfoSafePlus.frmNag Then
                 f.Close()
-            ElseIf InDialog.ContainsKey(f.GetType().Name) Then
-                Dim act As Action(Of Form) = InDialog(f.GetType().Name)
-                InDialog.Remove(f.GetType().Name)
-                f.BeginInvoke(act, f)
             ElseIf f.GetType().Name.Contains("MessageBox") Then
                 Dim answer As Button = f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" Or b.Text.Replace("&", "") = "OK")
                 If answer Is Nothing Then f.Close() Else answer.PerformClick()
@@ -82,9 +79,6 @@ Friend Module ProgramHelper
         CommonMod.con.Close()
     End Sub
 
-    ' What a user does in a window of that type the next time it opens, after its Load.
-    Friend ReadOnly InDialog As New Dictionary(Of String, Action(Of Form))
-
     Friend Function RecordValues(ByVal column As String, Optional ByVal table As String = "InfoSafeMain") As List(Of String)
         Dim values As New List(Of String)
         CommonMod.cmd.CommandText = "SELECT " & column & " FROM " & table & " ORDER BY [Key]"
@@ -114,4 +108,35 @@ Friend Module ProgramHelper
         End Using
         Return texts
     End Function
+    ' As Answering, and each window that opens is handed once to drive, through its message queue
+    ' so that the windows it opens in turn are still driven and answered. A failure in drive
+    ' closes that dialog and fails the step.
+    Friend Sub Answering(ByVal stepToRun As Action, ByVal drive As Action(Of Form))
+        Dim driven As New List(Of Form)
+        Dim failure As Exception = Nothing
+        Using driver As New Timer()
+            driver.Interval = 100
+            AddHandler driver.Tick, Sub()
+                                        For Each f As Form In Application.OpenForms.Cast(Of Form).Except(driven).ToArray()
+                                            driven.Add(f)
+                                            f.BeginInvoke(Sub()
+                                                              Try
+                                                                  drive(f)
+                                                              Catch ex As Exception
+                                                                  failure = ex
+                                                                  If f.Modal Then f.Close()
+                                                              End Try
+                                                          End Sub)
+                                        Next
+                                    End Sub
+            driver.Start()
+            Answering(stepToRun)
+        End Using
+        ' The dialogs closed by now are disposed: left to the finalizer at the end of the run,
+        ' Mono's Form.Dispose lays out their owner with fonts already finalized, and fails.
+        For Each f As Form In driven.Except(Application.OpenForms.Cast(Of Form)).ToArray()
+            f.Dispose()
+        Next
+        If failure IsNot Nothing Then Throw New InvalidOperationException("A dialog could not be driven", failure)
+    End Sub
 End Module

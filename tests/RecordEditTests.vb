@@ -64,16 +64,17 @@ Public Class RecordEditTests
         CommonMod.cmd.ExecuteNonQuery()
 
         For Each search As String() In {New String() {"Category", "Equals", "Credit Cards"}, New String() {"Any Field", "Contains", "amex"}}
-            InDialog("frmSearch") = Sub(f)
-                                         Dim dialog As InfoSafePlus.frmSearch = CType(f, InfoSafePlus.frmSearch)
-                                         dialog.cboSearch0.Text = search(0)
-                                         dialog.cboType0.Text = search(1)
-                                         dialog.cboText0.Text = search(2)
-                                         dialog.cboText1.Text = ""
-                                         dialog.optOr.Checked = True
-                                         dialog.cmdOK.PerformClick()
-                                     End Sub
-            Answering(Sub() main.mnuSearch.PerformClick())
+            Answering(Sub() main.mnuSearch.PerformClick(),
+                      Sub(f)
+                          Dim dialog As InfoSafePlus.frmSearch = TryCast(f, InfoSafePlus.frmSearch)
+                          If dialog Is Nothing Then Return
+                          dialog.cboSearch0.Text = search(0)
+                          dialog.cboType0.Text = search(1)
+                          dialog.cboText0.Text = search(2)
+                          dialog.cboText1.Text = ""
+                          dialog.optOr.Checked = True
+                          dialog.cmdOK.PerformClick()
+                      End Sub)
 
             Assert.Equal("Search Results: 1 records", main._StatusBar1_Panel1.Text)
             Assert.Equal("Amex", main.gridMain.GetData(1, 0))

@@ -8,12 +8,12 @@ Public Class TrialTests
         For Each ending As Date In {Today.AddDays(14).AddYears(-1), Today.AddDays(14), Today.AddDays(-1)}
             CommonMod.WriteINI("Main", "Parameter1", CommonMod.date_encode(ending.ToString("MM'/'dd'/'yyyy")), CommonMod.INIfile)
             Dim asked As String = "open"
-            InDialog("frmRegister") = Sub(f)
-                                           asked = "register"
-                                           f.Close()
-                                       End Sub
-            Answering(AddressOf CommonMod.check_exp_date)
-            InDialog.Remove("frmRegister")
+            Answering(AddressOf CommonMod.check_exp_date,
+                      Sub(f)
+                          If Not TypeOf f Is InfoSafePlus.frmRegister Then Return
+                          asked = "register"
+                          f.Close()
+                      End Sub)
             results.Add(asked & " " & CommonMod.expired)
         Next
 
