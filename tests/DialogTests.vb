@@ -6,25 +6,27 @@ Public Class DialogTests
         Dim main As InfoSafePlus.MainForm = StartMainForm()
         Dim available As New List(Of Integer)
         Dim selected As New List(Of String)
-        For Each print As Boolean In {True, False}
-            Answering(Sub() main.mnuPrint.PerformClick(),
-                      Sub(f)
-                          If TypeOf f Is InfoSafePlus.frmPrintOptions Then
-                              Dim options As InfoSafePlus.frmPrintOptions = CType(f, InfoSafePlus.frmPrintOptions)
-                              options.optPrintList.Checked = True
-                              options.cmdPrint.PerformClick()
-                          ElseIf TypeOf f Is InfoSafePlus.frmPrintCols Then
-                              Dim cols As InfoSafePlus.frmPrintCols = CType(f, InfoSafePlus.frmPrintCols)
-                              available.Add(cols.lstFieldsAvailable.Items.Count)
-                              selected = cols.lstFieldsSelected.Items.Cast(Of String).ToList()
-                              cols.lstFieldsSelected.Items.Clear()
-                              cols.lstFieldsSelected.Items.Add("Field 1 Data")
-                              If print Then cols.cmdPrint.PerformClick() Else cols.Close()
-                          ElseIf TypeOf f Is InfoSafePlus.PrintPreview Then
-                              f.Close()
-                          End If
-                      End Sub)
-        Next
+        ' Opened twice in one step: the second open finds the dialogs the first one left.
+        Answering(Sub()
+                      main.mnuPrint.PerformClick()
+                      main.mnuPrint.PerformClick()
+                  End Sub,
+                  Sub(f)
+                      If TypeOf f Is InfoSafePlus.frmPrintOptions Then
+                          Dim options As InfoSafePlus.frmPrintOptions = CType(f, InfoSafePlus.frmPrintOptions)
+                          options.optPrintList.Checked = True
+                          options.cmdPrint.PerformClick()
+                      ElseIf TypeOf f Is InfoSafePlus.frmPrintCols Then
+                          Dim cols As InfoSafePlus.frmPrintCols = CType(f, InfoSafePlus.frmPrintCols)
+                          available.Add(cols.lstFieldsAvailable.Items.Count)
+                          selected = cols.lstFieldsSelected.Items.Cast(Of String).ToList()
+                          cols.lstFieldsSelected.Items.Clear()
+                          cols.lstFieldsSelected.Items.Add("Field 1 Data")
+                          If available.Count = 1 Then cols.cmdPrint.PerformClick() Else cols.Close()
+                      ElseIf TypeOf f Is InfoSafePlus.PrintPreview Then
+                          f.Close()
+                      End If
+                  End Sub)
 
         Assert.Equal({25, 25}, available)
         Assert.Equal({"Field 1 Data"}, selected)
@@ -37,21 +39,22 @@ Public Class DialogTests
         Dim csv As String = Path.Combine(Path.GetTempPath(), "isp-" & Guid.NewGuid().ToString("N") & ".csv")
         Dim available As New List(Of Integer)
         Dim counts As New List(Of String)
-        For i As Integer = 1 To 2
-            Answering(Sub() main.mnuExport.PerformClick(),
-                      Sub(f)
-                          Dim export As InfoSafePlus.frmExport = TryCast(f, InfoSafePlus.frmExport)
-                          If export Is Nothing Then Return
-                          available.Add(export.lstFieldsAvailable.Items.Count)
-                          export.lblFilename.Text = csv
-                          export.optCSV.Checked = True
-                          export.lstFieldsSelected.Items.Clear()
-                          export.lstFieldsSelected.Items.Add("Field 1 Data")
-                          export.optExportAll.Checked = True
-                          export.cmdExport.PerformClick()
-                          counts.Add(Trim(export.lblNum.Text))
-                      End Sub)
-        Next
+        Answering(Sub()
+                      main.mnuExport.PerformClick()
+                      main.mnuExport.PerformClick()
+                  End Sub,
+                  Sub(f)
+                      Dim export As InfoSafePlus.frmExport = TryCast(f, InfoSafePlus.frmExport)
+                      If export Is Nothing Then Return
+                      available.Add(export.lstFieldsAvailable.Items.Count)
+                      export.lblFilename.Text = csv
+                      export.optCSV.Checked = True
+                      export.lstFieldsSelected.Items.Clear()
+                      export.lstFieldsSelected.Items.Add("Field 1 Data")
+                      export.optExportAll.Checked = True
+                      export.cmdExport.PerformClick()
+                      counts.Add(Trim(export.lblNum.Text))
+                  End Sub)
 
         Assert.Equal({25, 25}, available)
         Assert.Equal({"2", "2"}, counts)
@@ -62,20 +65,24 @@ Public Class DialogTests
         SaveRecords(FreshDataFolder(), "Alpha")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
         Dim shown As New List(Of String)
-        For Each delay As String In {"1", "2", Nothing}
-            Answering(Sub() main.mnuPreferences.PerformClick(),
-                      Sub(f)
-                          Dim prefs As InfoSafePlus.frmPreferences = TryCast(f, InfoSafePlus.frmPreferences)
-                          If prefs Is Nothing Then Return
-                          shown.Add(prefs.txtDelay.Text)
-                          If delay Is Nothing Then prefs.cmdCancel.PerformClick() : Return
-                          prefs.txtDelay.Text = delay
-                          prefs.txtLock.Text = "2"
-                          prefs.cmdSave.PerformClick()
-                      End Sub)
-            If delay = "1" Then Assert.Equal("", CommonMod.get_pref("InfoSafePrefs", "delsec"))
-        Next
+        Dim refusedSaved As String = Nothing
+        Answering(Sub()
+                      main.mnuPreferences.PerformClick()
+                      refusedSaved = CommonMod.get_pref("InfoSafePrefs", "delsec")
+                      main.mnuPreferences.PerformClick()
+                      main.mnuPreferences.PerformClick()
+                  End Sub,
+                  Sub(f)
+                      Dim prefs As InfoSafePlus.frmPreferences = TryCast(f, InfoSafePlus.frmPreferences)
+                      If prefs Is Nothing Then Return
+                      shown.Add(prefs.txtDelay.Text)
+                      If shown.Count = 3 Then prefs.cmdCancel.PerformClick() : Return
+                      prefs.txtDelay.Text = CStr(shown.Count) ' 1 is refused, 2 is kept
+                      prefs.txtLock.Text = "2"
+                      prefs.cmdSave.PerformClick()
+                  End Sub)
 
+        Assert.Equal("", refusedSaved)
         Assert.Equal({"10", "10", "2"}, shown)
         Assert.Equal("2", CommonMod.get_pref("InfoSafePrefs", "lock"))
         Assert.Equal(2 * 60 * 1000, main.cmpIdleTimer.SystemInterval)

@@ -108,17 +108,20 @@ Friend Module ProgramHelper
         End Using
         Return texts
     End Function
-    ' As Answering, and each window that opens is handed once to drive, through its message queue
-    ' so that the windows it opens in turn are still driven and answered. A failure in drive
-    ' closes that dialog and fails the step.
+    ' As Answering, and each window that opens is handed to drive (again when it is opened again),
+    ' through its message queue so that the windows it opens in turn are still driven and
+    ' answered. A failure in drive closes that dialog and fails the step.
     Friend Sub Answering(ByVal stepToRun As Action, ByVal drive As Action(Of Form))
         Dim driven As New List(Of Form)
+        Dim opened As New List(Of Form)
         Dim failure As Exception = Nothing
         Using driver As New Timer()
             driver.Interval = 100
             AddHandler driver.Tick, Sub()
                                         For Each f As Form In Application.OpenForms.Cast(Of Form).Except(driven).ToArray()
                                             driven.Add(f)
+                                            opened.Add(f)
+                                            AddHandler f.FormClosed, Sub() driven.Remove(f)
                                             f.BeginInvoke(Sub()
                                                               Try
                                                                   drive(f)
@@ -134,7 +137,7 @@ Friend Module ProgramHelper
         End Using
         ' The dialogs closed by now are disposed: left to the finalizer at the end of the run,
         ' Mono's Form.Dispose lays out their owner with fonts already finalized, and fails.
-        For Each f As Form In driven.Except(Application.OpenForms.Cast(Of Form)).ToArray()
+        For Each f As Form In opened.Except(Application.OpenForms.Cast(Of Form)).ToArray()
             f.Dispose()
         Next
         If failure IsNot Nothing Then Throw New InvalidOperationException("A dialog could not be driven", failure)
