@@ -141,7 +141,7 @@ Public Class PrintPreview
             If c2(1, i) <> "Category" And c2(1, i) <> "Value0" Then s = decode(s)
             rt.Cells(ctr, i).Text = s
         Next
-        If ReadINI("Main", "PrintRowUL", "0", INIfile) = "1" Then CType(rt.Rows(ctr), C1.C1Preview.TableVector).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.2mm", Color.Black)
+        If frmPrintCols.chkRowUL.Checked Then CType(rt.Rows(ctr), C1.C1Preview.TableVector).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.2mm", Color.Black)
 
     End Sub
 

@@ -689,7 +689,7 @@ Friend Class frmImport
 
         'import info from old databases
 
-        Dim filen As Int32, t1 As Integer = -1, tempstr As String = "", tempstr2 As String = "", t As Integer = 0
+        Dim cdb As IO.StreamReader = Nothing, t1 As Integer = -1, tempstr As String = "", tempstr2 As String = "", t As Integer = 0
 
         Try
             ' Set before the save calls below, which select the target table by this value.
@@ -700,14 +700,12 @@ Friend Class frmImport
                 result = CInt(MsgBox("Old " & filetype & " were found, do you want to import them?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Import " & filetype))
 
                 If result = CInt(MsgBoxResult.Yes) Then
-                    filen = FreeFile()
-
-                    oldFile = New IO.StreamReader(fn, System.Text.Encoding.GetEncoding(1252))
+                    cdb = New IO.StreamReader(fn, System.Text.Encoding.GetEncoding(1252))
                     num_imported = 0
                     lblCount.Visible = True
 
-                    While Not oldFile.EndOfStream
-                        import_file = oldFile.ReadLine()
+                    While Not cdb.EndOfStream
+                        import_file = cdb.ReadLine()
                         ' Besides comment and short lines, lines with "0x0002" at character 12 are
                         ' skipped.
                         If Not (Mid(CStr(import_file), 1, 1) = "#") And Len(import_file) > 3 And Not (Mid(CStr(import_file), 12, 6) = "0x0002") Then
@@ -745,7 +743,7 @@ Friend Class frmImport
                             lblCount.Refresh()
                         End If
                     End While
-                    oldFile.Close()
+                    cdb.Close()
                     lblCount.Text = "Importing " & filetype & ": " & Str(num_imported) & " (DONE)"
                     lblCount.Refresh()
                 End If
@@ -753,7 +751,7 @@ Friend Class frmImport
             End If
         Catch ex As Exception
             ShowError(ex, "import_old_DBs")
-            FileClose(CInt(filen))
+            If cdb IsNot Nothing Then cdb.Close()
         End Try
     End Sub
 

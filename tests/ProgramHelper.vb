@@ -94,18 +94,7 @@ Friend Module ProgramHelper
     Friend Function MessagesAnswered(ByVal stepToRun As Action) As List(Of String)
         Dim texts As New List(Of String)
         Dim textField As Reflection.FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", Reflection.BindingFlags.NonPublic).GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-        Using closer As New Timer()
-            closer.Interval = 200
-            AddHandler closer.Tick, Sub()
-                                        For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType() Is textField.DeclaringType).ToArray()
-                                            texts.Add(CStr(textField.GetValue(f)))
-                                        Next
-                                        AnswerDialogs()
-                                    End Sub
-            closer.Start()
-            stepToRun()
-            Application.DoEvents()
-        End Using
+        Answering(stepToRun, Sub(f) If f.GetType() Is textField.DeclaringType Then texts.Add(CStr(textField.GetValue(f))))
         Return texts
     End Function
     ' As Answering, and each window that opens is handed to drive (again when it is opened again),
