@@ -140,7 +140,7 @@ Partial Friend Class MainForm
 				End If
 			End If
 			
-			' ** Now refresh the list and highlight the title value **
+			' ** Now refresh the list and make the saved record's row (found by its key) the cursor row **
 			If ptMode = "Add" Or ph <> tempValues(0) Then
 				
 				ShowRecords()
@@ -149,8 +149,9 @@ Partial Friend Class MainForm
 				' everything after the loop.
 				ptMode = ""
 				For x = 1 To (gridMain.Rows.Count - 1)
-					If CStr(gridMain.GetData(x, 0)) = tempValues(0) Then
-						gridMain.Rows(x).Selected = True
+					If CStr(gridMain.GetData(x, 2)) = tempKey Then
+						gridMain.Row = x
+						gridMain.RowSel = x
 						Exit Sub
 					Else
 						gridMain.Rows(x).Selected = False

@@ -229,6 +229,12 @@ Namespace Global.C1.Win.C1FlexGrid
             MyBase.OnMouseDown(e)
         End Sub
 
+        ' Mono draws a cell's "&" as a mnemonic prefix; doubled, it shows as saved.
+        Protected Overrides Sub OnCellFormatting(e As DataGridViewCellFormattingEventArgs)
+            If TypeOf e.Value Is String Then e.Value = CStr(e.Value).Replace("&", "&&") : e.FormattingApplied = True
+            MyBase.OnCellFormatting(e)
+        End Sub
+
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             If _redraw Then MyBase.OnPaint(e)
         End Sub

@@ -1,7 +1,7 @@
 ' Add, edit, cancel and search in the main window, through its own buttons and menus.
 Public Class RecordEditTests
     <Fact>
-    Public Sub NewAndCopyWithATitleInUseGetTheirOwnKeys()
+    Public Sub NewAndCopyWithATitleInUseGetTheirOwnKeysAndDeleteTakesTheSavedOne()
         SaveRecords(FreshDataFolder(), "Gmail")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
 
@@ -14,6 +14,27 @@ Public Class RecordEditTests
 
         Assert.Equal({"Gmail", "Gmail", "Gmail"}, RecordValues("Value0"))
         Assert.Equal(3, RecordValues("[Key]").Distinct().Count())
+        Answering(Sub() main.cmdDelete.PerformClick())
+        Assert.Equal({"gmail", "gmail00"}, RecordValues("[Key]"))
+    End Sub
+
+    <Fact>
+    Public Sub RetitledRecordStaysTheListsCursorRowForItsNextSaveAndCancel()
+        SaveRecords(FreshDataFolder(), "Alpha Bank", "Beta Bank", "Gamma Bank")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        main.gridMain.Row = 3
+
+        main.txtValue0.Text = "Gamma Bank Gold"
+        Answering(Sub() main.cmdNewSave.PerformClick())
+        main.cboCat.Text = "Credit Cards"
+        Answering(Sub() main.cmdNewSave.PerformClick())
+        main.txtValue1.Text = "999"
+        main.cmdNewCancel.PerformClick()
+
+        Assert.Equal("Gamma Bank Gold", main.txtValue0.Text)
+        Assert.Equal({"Bank Accounts", "Bank Accounts", "Credit Cards"}, Enumerable.Range(1, 3).Select(Function(r) main.gridMain.GetData(r, 1)))
+        Assert.Equal({3, 1}, {main.gridMain.Row, main.gridMain.Rows.Selected.Count})
+        Assert.True(main.gridMain.Rows(3).Selected)
     End Sub
 
     <Fact>
