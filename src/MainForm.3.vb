@@ -357,6 +357,7 @@ Partial Friend Class MainForm
 			'** Editing categories in the master list **
 			activeDB = "cat"
 			VB6.ShowForm(frmMasterCat, VB6.FormShowConstants.Modal, Me)
+			frmMasterCat.Dispose()
 			
 			'** Reload main form categories **
 			cboHold = True ' Do not allow combo to trigger
@@ -452,6 +453,7 @@ Partial Friend Class MainForm
 	
 	Public Sub mnuPassword_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPassword.Click
 		frmSetPassword.ShowDialog()
+		frmSetPassword.Dispose()
 	End Sub
 	
 	Public Sub mnuPreferences_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles mnuPreferences.Click

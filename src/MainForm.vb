@@ -52,6 +52,7 @@ Partial Friend Class MainForm
 		Dim box As Control = last_obj
 		'call password generator screen 11/2/08
 		frmPasswordGen.ShowDialog()
+		frmPasswordGen.Dispose()
 		
 		' focused_idx is 111 only after OK with a generated password.
 		If Not box Is Nothing And focused_idx = 111 Then

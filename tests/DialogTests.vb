@@ -89,37 +89,75 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub GeneratedPasswordLandsInTheBoxTheCaretWasIn()
+    Public Sub GeneratedPasswordLandsInTheBoxTheCaretWasInAndOKWithoutGenerateLeavesIt()
         SaveRecords(FreshDataFolder(), "Alpha")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
         main.Activate()
-        main.txtValue2.Focus()
-        Application.DoEvents()
         Dim generated As String = ""
-        Answering(Sub() main.mnuGenPW.PerformClick(),
+        Dim shown As New List(Of String)
+        Answering(Sub()
+                      For i As Integer = 1 To 2
+                          main.txtValue2.Focus()
+                          Application.DoEvents()
+                          main.mnuGenPW.PerformClick()
+                      Next
+                  End Sub,
                   Sub(f)
                       Dim gen As InfoSafePlus.frmPasswordGen = TryCast(f, InfoSafePlus.frmPasswordGen)
                       If gen Is Nothing Then Return
-                      gen.cmdGenPW.PerformClick()
-                      generated = gen.txtPWGen.Text
-                      gen.cmdSave.PerformClick()
+                      shown.Add(gen.txtPWGen.Text)
+                      If shown.Count = 1 Then gen.cmdGenPW.PerformClick() : generated = gen.txtPWGen.Text
+                      gen.cmdSave.PerformClick() ' the second time without Generate
                   End Sub)
 
+        Assert.Equal({"", ""}, shown)
         Assert.Equal(8, generated.Length)
         Assert.Equal(generated, main.txtValue2.Text)
     End Sub
 
     <Fact>
-    Public Sub ClearListEmptiesTheMainWindowsCategoryBoxes()
+    Public Sub ChangePasswordReopenedAfterARefusalSavesThePasswordTyped()
         SaveRecords(FreshDataFolder(), "Alpha")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
-        Answering(Sub() main.mnuCat.PerformClick(),
+        Dim current As New Queue(Of String)({"wrong", ""})
+        Answering(Sub()
+                      main.mnuPassword.PerformClick()
+                      main.mnuPassword.PerformClick()
+                  End Sub,
+                  Sub(f)
+                      Dim dialog As InfoSafePlus.frmSetPassword = TryCast(f, InfoSafePlus.frmSetPassword)
+                      If dialog Is Nothing Then Return
+                      ' typed after what the boxes show
+                      dialog.txtCurrPW.AppendText(current.Dequeue())
+                      dialog.txtNewPW0.AppendText("Green7")
+                      dialog.txtNewPW1.AppendText("Green7")
+                      dialog.cmdPasswordOK.PerformClick()
+                  End Sub)
+
+        Assert.Empty(current)
+        Assert.Equal("Green7", Module1.currPW)
+    End Sub
+
+    <Fact>
+    Public Sub MasterCategoryListReopensWithEachFieldOnceAndClearListEmptiesTheMainWindowsBoxes()
+        SaveRecords(FreshDataFolder(), "Alpha")
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        Dim fieldLists As New List(Of List(Of String))
+        Answering(Sub()
+                      main.mnuCat.PerformClick()
+                      main.mnuCat.PerformClick()
+                  End Sub,
                   Sub(f)
                       If Not TypeOf f Is InfoSafePlus.frmMasterCat Then Return
-                      CType(f, InfoSafePlus.frmMasterCat).mnuClearList.PerformClick()
+                      Dim cat As InfoSafePlus.frmMasterCat = CType(f, InfoSafePlus.frmMasterCat)
+                      fieldLists.Add(cat.cboField12.Items.Cast(Of String).ToList())
+                      If fieldLists.Count = 2 Then cat.mnuClearList.PerformClick()
                       f.Close()
                   End Sub)
 
+        Assert.NotEmpty(fieldLists(0))
+        Assert.Equal(fieldLists(0).Distinct(), fieldLists(0))
+        Assert.Equal(fieldLists(0), fieldLists(1))
         Assert.Empty(main.cboCat.Items)
         Assert.Equal({"All Categories"}, main.cboFilter.Items.Cast(Of String))
     End Sub
