@@ -709,8 +709,9 @@ Module CommonMod
     Public Sub OpenWebSite(ByRef handle As Integer, ByRef webpage As String)
         Try
             If Environment.OSVersion.Platform = PlatformID.Unix Then
-                ' the desktop's opener takes an address without a scheme for a file
-                System.Diagnostics.Process.Start("xdg-open", If(webpage Like "*://*" Or webpage Like "mailto:*", webpage, "http://" & webpage))
+                ' the desktop's opener takes an address without a scheme for a file; in double
+                ' quotes the address is one argument (Mono reads a ' in it as a quote)
+                System.Diagnostics.Process.Start("xdg-open", Chr(34) & If(webpage Like "*://*" Or webpage Like "mailto:*", webpage, "http://" & webpage) & Chr(34))
             Else
                 System.Diagnostics.Process.Start(webpage)
             End If
@@ -1072,9 +1073,9 @@ Module CommonMod
                 n = Val(Mid(fExpDate, InStr(fExpDate, "/") + 1, InStrRev(fExpDate, "/") - InStr(fExpDate, "/")))
                 yr = Val(Mid(fExpDate, InStrRev(fExpDate, "/") + 1))
                 expired = 1 'assume unless
-                If mon = Month(Now) And n >= VB.Day(Now) Then expired = 0
-                If mon > 1 And mon = (Month(Now) + 1) And n <= (VB.Day(Now)) Then expired = 0
-                If mon = 1 And Month(Now) = 12 And n <= (VB.Day(Now)) Then expired = 0
+                If mon = Month(Now) And n >= VB.Day(Now) And yr = Year(Now) Then expired = 0
+                If mon > 1 And mon = (Month(Now) + 1) And n <= (VB.Day(Now)) And yr = Year(Now) Then expired = 0
+                If mon = 1 And Month(Now) = 12 And n <= (VB.Day(Now)) And yr = Year(Now) + 1 Then expired = 0
                 If yr < Year(Now) Then expired = 1
                 If expired = 1 Then
                     regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\QuareNo\InfoSafe")

@@ -50,6 +50,7 @@ Friend Class frmRegister
             registered = False
         Catch ex As Exception
             Call ShowError(ex, "cmdCodeOK_Click")
+            If expired = 1 Then End
         Finally
             Me.Close()
         End Try

@@ -26,10 +26,9 @@ Public Class ProgramProcessTests
         Throw New TimeoutException("No window " & pattern)
     End Function
 
-    ' Starts the program on the data folder and answers the evaluation notice with OK; returns
-    ' once its main window is up. No main window of this process stays (its Timer1 would also
-    ' look for the hotsync window, and its title would be mistaken for the child's).
-    Private Shared Function StartProgram(ByVal dir As String) As Process
+    ' Starts the program on the data folder. No main window of this process stays (its Timer1
+    ' would also look for the hotsync window, and its title would be mistaken for the child's).
+    Private Shared Function Launch(ByVal dir As String) As Process
         Forms.MainForm = Nothing
         Application.DoEvents() ' sends its window's removal to the display
         Dim home As String = Path.Combine(Path.GetTempPath(), "isp-home-" & Guid.NewGuid().ToString("N"))
@@ -45,7 +44,13 @@ Public Class ProgramProcessTests
         info.EnvironmentVariables("HOME") = home
         info.EnvironmentVariables("MONO_REGISTRY_PATH") = Path.Combine(home, "hklm")
         info.EnvironmentVariables("MONO_IOMAP") = "all"
-        Dim child As Process = Process.Start(info)
+        Return Process.Start(info)
+    End Function
+
+    ' Launches the program and answers the evaluation notice with OK; returns once its main
+    ' window is up.
+    Private Shared Function StartProgram(ByVal dir As String) As Process
+        Dim child As Process = Launch(dir)
         Try
             Xdo("windowfocus", WaitForWindow("^InfoSafe Plus - Evaluation Version$"), "sleep", "0.3", "key", "Return")
             WaitForWindow("^InfoSafe Plus - PC Companion")
@@ -68,6 +73,23 @@ Public Class ProgramProcessTests
         End Try
 
         Assert.Equal(New Point(100, 80), StartMainForm().Location)
+    End Sub
+
+    <Fact>
+    Public Sub ExpiredEvaluationEndsOnARegistrationCodeThatFailsWithAnError()
+        Dim dir As String = FreshDataFolder()
+        CommonMod.WriteINI("Main", "Parameter1", CommonMod.date_encode(Today.AddDays(-1).ToString("MM'/'dd'/'yyyy")), dir & "infosafeplus.ini")
+        Dim child As Process = Launch(dir)
+        Try
+            Xdo("windowfocus", WaitForWindow("^InfoSafe Plus - Expired$"), "sleep", "0.3", "key", "Return")
+            Xdo("windowfocus", WaitForWindow("^Register "), "sleep", "0.3", "type", "Dana Whitfield")
+            Xdo("key", "Tab", "type", "12ab5")
+            Xdo("key", "Return")
+            Xdo("windowfocus", WaitForWindow("^Error Exception Occurred$"), "sleep", "0.3", "key", "Return")
+            Assert.True(child.WaitForExit(20000))
+        Finally
+            If Not child.HasExited Then child.Kill()
+        End Try
     End Sub
 
     <Fact>
