@@ -82,7 +82,7 @@ Friend Class frmImport
 		If add_array(3) <> "" Then
             add_array(3) = add_array(3).TrimEnd(CChar(":"))
 		End If
-		For t2 = 4 To 20 Step 2
+		For t2 = 5 To 21 Step 2
 			If add_array(t2) <> "" Then
                 add_array(t2) = add_array(t2).TrimEnd(CChar(":"))
 			End If

@@ -48,8 +48,8 @@ Public Class OldVersionImportTests
         Dim dir As String = FreshDataFolder()
         Dim main As InfoSafePlus.MainForm = StartMainForm()
         Module1.build_array_overlay("old pw")
-        Dim values As New List(Of String)({"Credit Cards", "Card Name", "Name on Card:", "Jörg Müller"})
-        values.AddRange(Enumerable.Repeat("", 18))
+        Dim values As New List(Of String)({"Credit Cards", "Card Name", "Name on Card:", "Jörg Müller", "PIN:", "ratio 3:"})
+        values.AddRange(Enumerable.Repeat("", 16))
         Dim line As String = "1,0,""amex"",""Amex"",""" & String.Join(""",""", values.Select(Function(v) Module1.encode(v))) & """"
         Module1.build_array_overlay("")
         File.WriteAllBytes(dir & "InfoSafeMain.cdb", Text.Encoding.GetEncoding(1252).GetBytes("1,0,""þþwifs software parameter1"",""x""" & vbCrLf & line & vbCrLf))
@@ -71,5 +71,6 @@ Public Class OldVersionImportTests
         Assert.Equal("Credit Cards", main.cboCat.Text)
         Assert.Equal("Name on Card", main.cboField1.Text)
         Assert.Equal("Jörg Müller", main.txtValue1.Text)
+        Assert.Equal({"PIN", "ratio 3:"}, {main.cboField2.Text, main.txtValue2.Text})
     End Sub
 End Class

@@ -12,16 +12,18 @@ Public Class LinkTests
             Dim main As InfoSafePlus.MainForm = StartMainForm()
             main.txtValue1.Text = "www.example.org/x"
             main.txtValue2.Text = "me@example.org"
+            main.txtValue3.Text = "https://x.example/o'neil?id=7&x=1"
             Answering(Sub() main.cmdLink1.PerformClick())
             Answering(Sub() main.cmdLink2.PerformClick())
+            Answering(Sub() main.cmdLink3.PerformClick())
             Answering(Sub() main.mnuWebsite.PerformClick())
             For i As Integer = 1 To 50
-                If File.Exists(bin & "opened.log") AndAlso File.ReadAllLines(bin & "opened.log").Length = 3 Then Exit For
+                If File.Exists(bin & "opened.log") AndAlso File.ReadAllLines(bin & "opened.log").Length = 4 Then Exit For
                 Threading.Thread.Sleep(100)
             Next
 
             Assert.Equal({"Email", "Link"}, {main.cmdLink2.Text, main.cmdLink1.Text})
-            Assert.Equal({"http://www.example.org/x", "http://www.vendor.example/infosafe/", "mailto:me@example.org"}, File.ReadAllLines(bin & "opened.log").OrderBy(Function(l) l))
+            Assert.Equal({"http://www.example.org/x", "http://www.vendor.example/infosafe/", "https://x.example/o'neil?id=7&x=1", "mailto:me@example.org"}, File.ReadAllLines(bin & "opened.log").OrderBy(Function(l) l))
         Finally
             Environment.SetEnvironmentVariable("PATH", path)
         End Try
