@@ -1076,7 +1076,6 @@ Module CommonMod
                 If mon = Month(Now) And n >= VB.Day(Now) And yr = Year(Now) Then expired = 0
                 If mon > 1 And mon = (Month(Now) + 1) And n <= (VB.Day(Now)) And yr = Year(Now) Then expired = 0
                 If mon = 1 And Month(Now) = 12 And n <= (VB.Day(Now)) And yr = Year(Now) + 1 Then expired = 0
-                If yr < Year(Now) Then expired = 1
                 If expired = 1 Then
                     regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\QuareNo\InfoSafe")
                     If regKey IsNot Nothing Then
