@@ -35,6 +35,7 @@ Module CommonMod
     Public makeDupe As Boolean
     Public frmReady As Boolean
     Public codeKey_orig As Integer
+    Public instanceMutex As System.Threading.Mutex
     Public Const ODBC_ADD_DSN As Long = 1 ' Add data source
     Public Const ODBC_REMOVE_DSN As Long = 3 ' Remove data source
     Public Const website As String = "www.quareno.com"
@@ -120,6 +121,8 @@ Module CommonMod
                 delete_index(tempkey, "InfoSafeCatX")
                 dr1.Close()
                 num = da_local.ExecuteNonQuery()
+            Else
+                dr1.Close()
             End If
         Catch ex As Exception
             ShowError(ex, "delete_record")
@@ -145,6 +148,8 @@ Module CommonMod
                 End If
                 dr1.Close()
                 num = da_local.ExecuteNonQuery()
+            Else
+                dr1.Close()
             End If
         Catch ex As Exception
             ShowError(ex, "delete_index")
@@ -173,6 +178,8 @@ Module CommonMod
                 End If
                 dr1.Close()
                 num = da_local.ExecuteNonQuery()
+            Else
+                dr1.Close()
             End If
         Catch ex As Exception
             ShowError(ex, "delete_record_bynum")
@@ -213,6 +220,8 @@ Module CommonMod
                 thiszip.Close()
             Catch
                 MessageBox.Show("Can't create backup file, please try again." & CR & CR & "Directory: " & backupPath & CR & CR & "Filename: " & bakfile, "Backup Failed")
+                thiszip.Close()
+                Exit Sub
             End Try
 
             result = MsgBox("Database backup complete." & CR & CR & "The backup has been saved to:" & CR & backupPath & CR & CR & "The filename is: " & CR & bakfile, MsgBoxStyle.OkOnly, "Backup Complete")
@@ -499,9 +508,9 @@ Module CommonMod
     End Sub
     Public Sub DeleteDSN(ByVal sDSN As String)
         Dim regKey As Microsoft.Win32.RegistryKey
-        regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ODBC\ODBC.INI\ODBC Data Sources\" & sDSN)
+        regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ODBC\ODBC.INI\ODBC Data Sources", True)
         If regKey IsNot Nothing Then
-            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\ODBC\ODBC.INI\ODBC Data Sources\" & sDSN)
+            regKey.DeleteValue(sDSN, False)
         End If
         regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\ODBC\ODBC.INI\" & sDSN)
         If regKey IsNot Nothing Then
@@ -609,6 +618,8 @@ Module CommonMod
         ' This Block of code solve this problem....
         Dim createdNew As Boolean
         m = New System.Threading.Mutex(True, "QuareNo-InfoSafe", createdNew)
+        ' Kept for the program's life: once collected, the mutex is gone and a second copy starts.
+        instanceMutex = m
         If createdNew Then
             m.ReleaseMutex()
         Else
@@ -772,6 +783,7 @@ Module CommonMod
     Public Function rtf_field(ByRef lbl As String, ByRef fld As String) As String
         Dim rstr As String
         If fld <> "" Then
+            fld = VB.Replace(fld, "\", "\\")
             fld = VB.Replace(fld, "}", "\}")
             fld = VB.Replace(fld, "{", "\{")
             fld = VB.Replace(fld, CR, "\line\tab ")
@@ -792,7 +804,7 @@ Module CommonMod
         Do
             sngTimer = Microsoft.VisualBasic.DateAndTime.Timer
             If sngTimer < sngStopTime Then
-                sngEndTime = sngStopTime - 24 * 60 * 60
+                sngEndTime = sngStopTime + sngDelay - 24 * 60 * 60
             End If
             System.Windows.Forms.Application.DoEvents()
         Loop While sngTimer < sngEndTime

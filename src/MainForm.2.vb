@@ -402,6 +402,7 @@ Partial Friend Class MainForm
                 ' Blocks the add once the table holds 16000 or more records.
                 If count_records("InfoSafeMain") > 15999 Then
                     result = MsgBox("You may not have more than " & Str(15999) & " recipes.  This is a synchronization limit.", MsgBoxStyle.OKOnly, "Database Limit")
+                    frmReady = True
                     Exit Sub
                 End If
             End If

@@ -377,7 +377,7 @@ Partial Friend Class MainForm
 		Dim result As Integer
 		Try
 			Dim eMessage As String
-			If gridMain.Rows.Count = 0 Then Exit Sub
+			If gridMain.Rows.Count < 2 Then Exit Sub
 			My.Computer.Clipboard.Clear()
 			My.Computer.Clipboard.SetText(CopyClipText())
 			eMessage = "The record (" & txtValue0.Text & ") has been copied to the clipboard." & CR & CR
@@ -661,7 +661,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue1.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue1
+        Dim wNextControl As Control = txtValue2
         KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
@@ -670,7 +670,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue2.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue1
+        Dim wNextControl As Control = txtValue3
         KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
@@ -679,7 +679,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue3.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue1
+        Dim wNextControl As Control = txtValue4
         KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
@@ -688,7 +688,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue4.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue1
+        Dim wNextControl As Control = txtValue5
         KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
@@ -697,7 +697,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue5_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue5.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue1
+        Dim wNextControl As Control = txtValue6
         KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
@@ -706,7 +706,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue6_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue6.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue1
+        Dim wNextControl As Control = txtValue7
         KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
         If KeyAscii = 0 Then
             eventArgs.Handled = True

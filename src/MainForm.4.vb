@@ -36,12 +36,12 @@ Partial Friend Class MainForm
 
 
     Private Sub txtValue7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValue7.KeyPress
-        If HandleEnterKey(Asc(e.KeyChar), txtValue1) = 0 Then e.Handled = True
+        If HandleEnterKey(Asc(e.KeyChar), txtValue8) = 0 Then e.Handled = True
 
     End Sub
 
     Private Sub txtValue8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValue8.KeyPress
-        If HandleEnterKey(Asc(e.KeyChar), txtValue1) = 0 Then e.Handled = True
+        If HandleEnterKey(Asc(e.KeyChar), txtValue9) = 0 Then e.Handled = True
 
     End Sub
 
@@ -50,6 +50,7 @@ Partial Friend Class MainForm
     End Sub
 
     Private Sub gridMain_SelChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gridMain.SelChange
+        Dim loading As Boolean = False
 
         Try
 
@@ -63,6 +64,7 @@ Partial Friend Class MainForm
                 ' SelChange exits here instead of loading again.
                 If frmReady = False Then Exit Sub
                 frmReady = False
+                loading = True
                 ' Column 2 of the selected row is what ShowFields receives, not the row index.
                 ShowFields(.GetData(.RowSel, 2))
             End With
@@ -79,9 +81,9 @@ Partial Friend Class MainForm
         Catch ex As Exception
             ShowError(ex, "gridMain_SelChange")
         Finally
-            ' Finally runs on every exit path, including the Exit Sub lines above, so frmReady is
-            ' always True when this handler returns.
-            frmReady = True
+            ' Finally runs on every exit path; only the call that cleared frmReady sets it again,
+            ' so a nested call that exited above leaves the outer load guarded.
+            If loading Then frmReady = True
         End Try
 
     End Sub

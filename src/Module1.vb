@@ -251,6 +251,7 @@ Module Module1
             End If
             rs.Close()
         Catch ex As Exception
+            If Not rs Is Nothing Then rs.Close()
             ShowError(ex, "save_catx")
         End Try
     End Sub
@@ -287,6 +288,7 @@ Module Module1
                 iResult = SaveCommand.ExecuteNonQuery()
             End If
         Catch ex As Exception
+            If Not rs Is Nothing Then rs.Close()
             ShowError(ex, "save_master_field")
         End Try
     End Sub
@@ -323,6 +325,7 @@ Module Module1
                 iResult = SaveCommand.ExecuteNonQuery()
             End If
         Catch ex As Exception
+            If Not rs Is Nothing Then rs.Close()
             ShowError(ex, "save_master_cat")
         End Try
     End Sub

@@ -96,6 +96,12 @@ Public Class RecordListTests
         Using archive As System.IO.Compression.ZipArchive = System.IO.Compression.ZipFile.OpenRead(zip)
             Assert.Contains("InfoSafePlus.mdb", archive.Entries.Select(Function(e) e.FullName))
         End Using
+
+        ' A backup folder that can't be made (below a file) is told as a failure only.
+        CommonMod.backupPath = zip & "/sub/"
+        Dim told As List(Of String) = MessagesAnswered(AddressOf CommonMod.backup_common)
+        Assert.Contains(told, Function(m) m.StartsWith("Can't create backup file"))
+        Assert.DoesNotContain(told, Function(m) m.StartsWith("Database backup complete"))
     End Sub
 
     <Fact>

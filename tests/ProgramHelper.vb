@@ -23,12 +23,11 @@ Friend Module ProgramHelper
     End Function
 
     ' Runs MainForm_Load through Show; the evaluation notice is answered with OK as a user would.
-    ' check_single_instance leaves its Mutex to the garbage collector; while an earlier start's
-    ' still lives, a start in this process says "A previous instance" and Ends: it is collected first.
+    ' check_single_instance keeps its Mutex; while an earlier start's is open, a start in this
+    ' process says "A previous instance" and Ends: it is closed first.
     Friend Function StartMainForm() As InfoSafePlus.MainForm
         Forms.MainForm = Nothing
-        GC.Collect()
-        GC.WaitForPendingFinalizers()
+        If CommonMod.instanceMutex IsNot Nothing Then CommonMod.instanceMutex.Close()
         Answering(Sub() Forms.MainForm.Show())
         Return Forms.MainForm
     End Function
