@@ -100,6 +100,7 @@ Public Class PrintPreview
             Cursor.Current = Cursors.Default
 
         Catch ex As Exception
+            If dr IsNot Nothing Then dr.Close()
             ShowError(ex, "PrintPreview_Load")
         End Try
     End Sub
@@ -137,7 +138,7 @@ Public Class PrintPreview
 
         ' now put it all together
         For i = 0 To numCols - 1
-            s = dr.GetString(dr.GetOrdinal(c2(1, i)))
+            s = dr.GetValue(dr.GetOrdinal(c2(1, i))).ToString() ' a null column prints empty
             If c2(1, i) <> "Category" And c2(1, i) <> "Value0" Then s = decode(s)
             rt.Cells(ctr, i).Text = s
         Next

@@ -85,6 +85,26 @@ Public Class RecordListTests
     End Sub
 
     <Fact>
+    Public Sub PrintListShowsEveryRecordWithAColumnLeftNull()
+        SaveRecords(FreshDataFolder(), "Alpha", "Beta")
+        StartMainForm()
+        CommonMod.cmd.CommandText = "UPDATE InfoSafeMain SET Label11=NULL, Value11=NULL WHERE [Key]='alpha'"
+        CommonMod.cmd.ExecuteNonQuery()
+        Forms.frmPrintOptions.optPrintAll.Checked = True
+        Forms.frmPrintOptions.optPrintList.Checked = True
+        Forms.frmPrintCols = Nothing
+        Forms.frmPrintCols.lstFieldsSelected.Items.AddRange({"Field 1 Data", "Field 12 Data", "Field 2 Data"})
+
+        Forms.PrintPreview = Nothing
+        Answering(Sub() Forms.PrintPreview.Show())
+        Dim page As String = String.Join(vbCrLf, Forms.PrintPreview.C1PrintDocument1.Pages)
+
+        Assert.Contains("Alpha", page)
+        Assert.Contains("Beta", page)
+        Assert.Contains("12345", page)
+    End Sub
+
+    <Fact>
     Public Sub BackupZipsTheDatabaseIntoTheBackupFolder()
         SaveRecords(FreshDataFolder(), "Alpha")
         StartMainForm()
