@@ -371,40 +371,41 @@ Friend Class frmImport
                                     End If
                                 End If
                             End If
-                        End If
-                        'add the rest in order
-                        For tx = 0 To tt - 1
-                            ' Every slot whose DBFields name matches the selected column receives
-                            ' that column's value.
-                            For ty = 0 To CInt(Val(DBFields(0, 0)) - 1)
-                                If DBFields(ty + 1, 0) = lstFieldsSelected.Items(tx) Then
-                                    'key field could be here
-                                    add_array(ty) = import_line(tx)
-                                    If add_array(ty).Length > CInt(DBFields(ty + 1, 2)) Then
-                                        add_array(ty).Substring(0, CInt(DBFields(ty + 1, 2) - 1))
-                                    End If
-                                    ' The header text becomes the label for the matched data slot.
-                                    ' The title's label is slot 2; every other label is the slot
-                                    ' just before its data.
-                                    If chkFieldnames.CheckState = CheckState.Checked Then
-                                        If ty = 0 Then
-                                            add_array(ty + 2) = field_names(tx)
-                                            If add_array(ty + 2).Length > 15 Then
-                                                add_array(ty + 2).Substring(0, 14)
-                                            End If
-                                        Else
-                                            add_array(ty - 1) = field_names(tx)
-                                            If add_array(ty - 1).Length > 15 Then
-                                                add_array(ty - 1).Substring(0, 14)
+                            'add the rest in order
+                            For tx = 0 To tt - 1
+                                ' Every slot whose DBFields name matches the selected column receives
+                                ' that column's value.
+                                For ty = 0 To CInt(Val(DBFields(0, 0)) - 1)
+                                    If DBFields(ty + 1, 0) = lstFieldsSelected.Items(tx) Then
+                                        'key field could be here
+                                        add_array(ty) = import_line(tx)
+                                        If add_array(ty).Length > CInt(DBFields(ty + 1, 2)) Then
+                                            add_array(ty).Substring(0, CInt(DBFields(ty + 1, 2) - 1))
+                                        End If
+                                        ' The header text becomes the label for the matched data slot
+                                        ' (slot 0 or an even slot from 4); a category or label column
+                                        ' takes none. The title's label is slot 2; every other label is
+                                        ' the slot just before its data.
+                                        If chkFieldnames.CheckState = CheckState.Checked Then
+                                            If ty = 0 Then
+                                                add_array(ty + 2) = field_names(tx)
+                                                If add_array(ty + 2).Length > 15 Then
+                                                    add_array(ty + 2).Substring(0, 14)
+                                                End If
+                                            ElseIf ty > 3 And ty Mod 2 = 0 Then
+                                                add_array(ty - 1) = field_names(tx)
+                                                If add_array(ty - 1).Length > 15 Then
+                                                    add_array(ty - 1).Substring(0, 14)
+                                                End If
                                             End If
                                         End If
                                     End If
-                                End If
-                            Next ty
-                        Next tx
-                        ' Done before EndAdd because the record key is built from the title.
-                        add_array(0) = CheckForDupe(add_array(0), "InfoSafeMain")
-                        EndAdd()
+                                Next ty
+                            Next tx
+                            ' Done before EndAdd because the record key is built from the title.
+                            add_array(0) = CheckForDupe(add_array(0), "InfoSafeMain")
+                            EndAdd()
+                        End If
                     Loop
                 Else
                     'dBase format (old InfoSafe 4.x)

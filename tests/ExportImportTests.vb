@@ -39,6 +39,28 @@ Public Class ExportImportTests
         Assert.Equal("Account Number", Module1.decode(RecordValues("Label1").Single()))
         Assert.Equal("12345", Module1.decode(RecordValues("Value1").Single()))
     End Sub
+
+    <Fact>
+    Public Sub CsvLineIsImportedOnceWithTheFirstRowAsItsLabels()
+        Dim csv As String = Path.Combine(Path.GetTempPath(), "isp-" & Guid.NewGuid().ToString("N") & ".csv")
+        File.WriteAllText(csv, "Name,Category,Number" & vbCrLf & "Alpha,Bank Accounts,12345" & vbCrLf & vbCrLf)
+        FreshDataFolder()
+        StartMainForm()
+        Dim import As InfoSafePlus.frmImport = Forms.frmImport
+        import.Show()
+        import.optFormatCSV.Checked = True
+        import.lblFilename.Text = csv
+        import.lstFieldsSelected.Items.Clear()
+        import.lstFieldsSelected.Items.AddRange(New Object() {"Field 1 Data", "Category", "Field 2 Data"})
+        import.optDLcomma.Checked = True
+        import.chkHeader.Checked = False
+        import.chkFieldnames.Checked = True
+        Answering(Sub() import.cmdImport.PerformClick())
+
+        Assert.Equal(New String() {"Alpha"}, RecordValues("Value0"))
+        Assert.Equal(New String() {"Bank Accounts"}, RecordValues("Category"))
+        Assert.Equal({"Name", "Number", "12345"}, {"Label0", "Label1", "Value1"}.Select(Function(c) Module1.decode(RecordValues(c).Single())))
+    End Sub
 End Class
 
 ' An older version's main file, written on Windows in code page 1252 with its own password.
