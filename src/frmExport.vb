@@ -36,7 +36,7 @@ Friend Class frmExport
             ' Data columns start at ordinal 3, one for each field counted in DBFields(0, 0). For
             ' example, a count of 25 reads ordinals 3 through 27.
             For i = 3 To (CInt(DBFields(0, 0)) + 2)
-                retstring = dr.GetValue(i)
+                retstring = dr.GetValue(i).ToString() ' a null column is written empty
                 'double quote
                 retstring = Replace(retstring, Chr(34), "ESC_DBL_QUOTE")
                 'back slash
@@ -53,7 +53,7 @@ Friend Class frmExport
             For i = 0 To (NumFieldsToExport - 1)
                 ' tempFields(1, i) must have been filled by the header loop at 779. A label with
                 ' no match in DBFields gives GetOrdinal no valid column name.
-                retstring = dr.GetString(dr.GetOrdinal(tempFields(1, i)))
+                retstring = dr.GetValue(dr.GetOrdinal(tempFields(1, i))).ToString()
                 ' Category and Value0 are written as stored, and every other field goes through
                 ' decode.
                 If tempFields(1, i) <> "Category" And tempFields(1, i) <> "Value0" Then

@@ -1,11 +1,14 @@
-' CSV export of the selected records, the export dialog's kept choices, and the import of that file.
+' CSV export of the selected records, the export dialog's kept choices, a live export of all, and
+' the import of the CSV file. Each record has a column left null.
 Public Class ExportImportTests
     <Fact>
     Public Sub SelectedRecordExportsAndImportsBackIntoItsCategory()
         SaveRecords(FreshDataFolder(), "Alpha", "Beta")
         StartMainForm()
+        CommonMod.cmd.CommandText = "UPDATE InfoSafeMain SET Label11=NULL, Value11=NULL"
+        CommonMod.cmd.ExecuteNonQuery()
         Dim csv As String = Path.Combine(Path.GetTempPath(), "isp-" & Guid.NewGuid().ToString("N") & ".csv")
-        Dim fields As Object() = {"Field 1 Data", "Category", "Field 2 Data"}
+        Dim fields As Object() = {"Field 1 Data", "Category", "Field 2 Data", "Field 12 Data"}
         Dim export As InfoSafePlus.frmExport = Forms.frmExport
         export.Show()
         export.lblFilename.Text = csv
@@ -20,6 +23,11 @@ Public Class ExportImportTests
         Forms.frmExport.Show()
         Assert.True(Forms.frmExport.optDLtab.Checked)
         Assert.True(Forms.frmExport.optExportSelected.Checked)
+        Forms.frmExport.lblFilename.Text = csv & ".live"
+        Forms.frmExport.optLive.Checked = True
+        Forms.frmExport.optExportAll.Checked = True
+        Answering(Sub() Forms.frmExport.cmdExport.PerformClick())
+        Assert.Equal(2, File.ReadAllLines(csv & ".live").Count(Function(l) l.StartsWith("data,")))
         Forms.frmExport = Nothing
 
         FreshDataFolder()
