@@ -83,6 +83,7 @@ Friend Class frmExport
     End Function
     
     Private Sub cmdExport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExport.Click
+        Dim FNum As Integer
         Try
 
             Dim DelimChar As String
@@ -114,7 +115,6 @@ Friend Class frmExport
                 If response = 7 Then Return 'did not overwrite, exit
             End If
 
-            Dim FNum As Integer
             FNum = FreeFile()
             ' Output mode creates the file or truncates an existing one.
             FileOpen(FNum, lblFilename.Text, OpenMode.Output)
@@ -333,6 +333,8 @@ Friend Class frmExport
             MsgBox("Export Complete", MsgBoxStyle.OkOnly, "Export")
 
         Catch ex As Exception
+            If dr IsNot Nothing Then dr.Close()
+            FileClose(FNum)
             ShowError(ex, "cmdExport_click")
         Finally
             ' This also runs on the early Returns above, so the dialog closes after each
