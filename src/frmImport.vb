@@ -240,6 +240,7 @@ Friend Class frmImport
                     'stop user from being able to import too many records
                     If count_records("InfoSafeMain") > 15999 Then
                         result = CInt(MsgBox("You may not have more than " & Str(CShort(15999)) & " records.  This is a synchronization limit.", MsgBoxStyle.OkOnly, "Database Limit"))
+                        FileClose(CInt(filen))
                         Exit Sub
                     End If
                 End If
@@ -261,6 +262,7 @@ Friend Class frmImport
                     Next tx
                     If t1 = 0 Then
                         MsgBox("The 'Field 1 Data' field is the Title field and must be one of the fields imported.  Please check the fields to be imported and try again.", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Required Field")
+                        FileClose(CInt(filen))
                         Exit Sub
                     End If
                     Dim imp_ord As String
@@ -332,7 +334,7 @@ Friend Class frmImport
                                 If DBFields(2, 0) = lstFieldsSelected.Items(tx) Then
                                     add_array(1) = import_line(tx)
                                     If add_array(1).Length > CInt(DBFields(2, 2)) Then
-                                        add_array(1).Substring(0, CInt(DBFields(2, 2) - 1))
+                                        add_array(1) = add_array(1).Substring(0, CInt(DBFields(2, 2) - 1))
                                     End If
                                 End If
                             Next tx
@@ -358,6 +360,7 @@ Friend Class frmImport
                                     Next tx
                                     oleReader.Close()
                                 Else
+                                    oleReader.Close()
                                     'if there is no category, create it?
                                     If count_records("InfoSafeCat") < 50 Then
                                         ' This is offered only while the master list has fewer
@@ -390,12 +393,12 @@ Friend Class frmImport
                                             If ty = 0 Then
                                                 add_array(ty + 2) = field_names(tx)
                                                 If add_array(ty + 2).Length > 15 Then
-                                                    add_array(ty + 2).Substring(0, 14)
+                                                    add_array(ty + 2) = add_array(ty + 2).Substring(0, 14)
                                                 End If
                                             ElseIf ty > 3 And ty Mod 2 = 0 Then
                                                 add_array(ty - 1) = field_names(tx)
                                                 If add_array(ty - 1).Length > 15 Then
-                                                    add_array(ty - 1).Substring(0, 14)
+                                                    add_array(ty - 1) = add_array(ty - 1).Substring(0, 14)
                                                 End If
                                             End If
                                         End If
@@ -780,13 +783,14 @@ Friend Class frmImport
 
                 'show the first line of the file as a sample
                 FileOpen(t1, lblFilename.Text, OpenMode.Input)
-                ' LineInput throws on an empty file. The Catch below reports it, and the label
-                ' keeps the new file name.
+                ' LineInput throws on an empty file. The Catch below closes the file and reports
+                ' it, and the label keeps the new file name.
                 lblSample.Text = LineInput(CInt(t1))
 
                 FileClose(CInt(t1))
             End If
         Catch ex As Exception
+            FileClose(CInt(t1))
             ShowError(ex, "cmdFileName_Click")
         End Try
     End Sub
