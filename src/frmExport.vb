@@ -336,11 +336,10 @@ Friend Class frmExport
             If dr IsNot Nothing Then dr.Close()
             FileClose(FNum)
             ShowError(ex, "cmdExport_click")
-        Finally
-            ' This also runs on the early Returns above, so the dialog closes after each
-            ' validation message and after a declined overwrite.
-            Me.Close()
         End Try
+        ' Closed here, not in a Finally: after a validation message or a declined overwrite the
+        ' dialog stays open with the user's choices, to be corrected.
+        Me.Close()
     End Sub
 
     Private Sub cmdGetDir_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdGetDir.Click
@@ -498,20 +497,22 @@ Friend Class frmExport
         Try
             If lstFieldsSelected.SelectedIndex = -1 Then Exit Sub
 
-            Dim i As Integer
+            Dim i, removedAt As Integer
             For i = 0 To lstFieldsSelected.Items.Count - 1
                 ' The upper bound is evaluated once, so this guard stops the loop after removals
                 ' shrink the list.
                 If i > lstFieldsSelected.Items.Count - 1 Then Exit For
                 If lstFieldsSelected.GetSelected(i) = True Then
                     lstFieldsSelected.Items.RemoveAt(i)
+                    removedAt = i
                     ' Stepping back rechecks the index that the next item shifted into.
                     i = i - 1
                 End If
             Next
 
-            If (lstFieldsSelected.SelectedIndex > lstFieldsSelected.Items.Count - 1) And (lstFieldsSelected.Items.Count > 0) Then
-                lstFieldsSelected.SetSelected(lstFieldsSelected.Items.Count - 1, True)
+            ' The item that moved up into the last removed place is selected, or the last item.
+            If lstFieldsSelected.Items.Count > 0 Then
+                lstFieldsSelected.SetSelected(Math.Min(removedAt, lstFieldsSelected.Items.Count - 1), True)
             End If
 
         Catch ex As Exception

@@ -115,6 +115,7 @@ Friend Class frmImport
 	
 	Private Sub cmdRemove_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRemove.Click
 		Dim t3 As Integer
+		Dim removedAt As Integer
 		Try
             If lstFieldsSelected.SelectedIndex = -1 Then Exit Sub 'nothing selected
 			For t3 = 0 To lstFieldsSelected.Items.Count - 1
@@ -123,13 +124,14 @@ Friend Class frmImport
 				If t3 > lstFieldsSelected.Items.Count - 1 Then Exit For ' have gone past end of the array
 				If lstFieldsSelected.GetSelected(t3) = True Then
 					lstFieldsSelected.Items.RemoveAt(t3)
+					removedAt = t3
 					' RemoveAt shifts the next item into this index, so the same index is checked
 					' again.
 					t3 = t3 - 1 'redo this entry - if two selected together
 				End If
 			Next t3
 			'focus next option in list - if past the end then focus last option
-			If lstFieldsSelected.SelectedIndex > lstFieldsSelected.Items.Count - 1 And lstFieldsSelected.Items.Count > 0 Then lstFieldsSelected.SetSelected(lstFieldsSelected.Items.Count - 1, True)
+			If lstFieldsSelected.Items.Count > 0 Then lstFieldsSelected.SetSelected(Math.Min(removedAt, lstFieldsSelected.Items.Count - 1), True)
 		Catch ex As Exception
 			ShowError(ex, "cmdRemove_Click")
 		End Try
@@ -486,15 +488,16 @@ Friend Class frmImport
             FileClose(CInt(filen))
         Finally
             ' Every exit from the Try runs this block, including the early Exit Sub after a
-            ' validation message. So the dialog always closes and the password overlay is always
-            ' reset.
+            ' validation message, so the password overlay is always reset.
             build_array_overlay(currPW)
             If oldFile IsNot Nothing Then oldFile.Close()
             cmdImport.Visible = True
             cmdFileName.Visible = True
             lblCount.Text = ""
-            Me.Close()
         End Try
+        ' Closed here, not in the Finally: after a validation message the dialog stays open with
+        ' the user's choices, to be corrected.
+        Me.Close()
 	End Sub
 	
 	''' <summary>

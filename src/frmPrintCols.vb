@@ -76,6 +76,7 @@ Friend Class frmPrintCols
     Private Sub cmdRemove_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRemove.Click
         Try
             If lstFieldsSelected.SelectedIndex = -1 Then Exit Sub
+            Dim removedAt As Integer
 
             'Start at the first index, and cycle through until the list box ends
             For i As Integer = 0 To lstFieldsSelected.Items.Count - 1
@@ -88,14 +89,15 @@ Friend Class frmPrintCols
                 End If
                 If lstFieldsSelected.GetSelected(i) = True Then
                     lstFieldsSelected.Items.RemoveAt(i)
+                    removedAt = i
                     ' Step back so the item that shifted into index i is checked too.
                     i = i - 1
                 End If
             Next i
 
-            'If the selection is past the end of the list box and the list is not empty, select the last item
-            If lstFieldsSelected.SelectedIndex > lstFieldsSelected.Items.Count - 1 And lstFieldsSelected.Items.Count > 0 Then
-                lstFieldsSelected.SetSelected(lstFieldsSelected.Items.Count - 1, True)
+            'Select the item that moved up into the last removed place; if that is past the end of the list box and the list is not empty, select the last item
+            If lstFieldsSelected.Items.Count > 0 Then
+                lstFieldsSelected.SetSelected(Math.Min(removedAt, lstFieldsSelected.Items.Count - 1), True)
             End If
 
 
