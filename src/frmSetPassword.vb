@@ -101,10 +101,12 @@ Friend Class frmSetPassword
                     key31 = decode(rs.GetString(22))
 
                     key14 = decode(rs.GetString(23))
-                    key15 = decode(rs.GetString(24))
-                    key32 = decode(rs.GetString(25))
-                    key33 = decode(rs.GetString(26))
-                    key34 = decode(rs.GetString(27))
+                    ' The last four columns may be null, as ShowFields allows; a null one reads as
+                    ' empty instead of stopping the loop with the password already switched.
+                    key15 = decode(rs.GetValue(24).ToString)
+                    key32 = decode(rs.GetValue(25).ToString)
+                    key33 = decode(rs.GetValue(26).ToString)
+                    key34 = decode(rs.GetValue(27).ToString)
 
                     If KeyType = 0 Then KeyType = 4
 

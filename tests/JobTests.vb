@@ -48,6 +48,9 @@ Public Class PasswordTests
     Public Sub ChangePasswordReencodesTheRecordsRefusesAWrongOldOneAndClears()
         SaveRecords(FreshDataFolder(), "My Bank")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
+        ' as a record of an older data file holds them: the last label and value are null
+        CommonMod.cmd.CommandText = "UPDATE InfoSafeMain SET Label11=NULL, Value11=NULL"
+        CommonMod.cmd.ExecuteNonQuery()
         ChangePassword(main, "", "secret")
         Passwords.Enqueue("secret")
         main = StartMainForm()
