@@ -16,24 +16,25 @@ Friend Class frmPreferences
 	Private Sub cmdSave_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSave.Click
 		Try
 			' All four entries are checked before anything is stored, so one bad entry saves
-			' nothing. Val reads only leading digits and gives 0 for empty or non-numeric text,
-			' which fails the lower bound.
-			If Val(txtDelay.Text) < 2 Or Val(txtDelay.Text) > 99 Then
+			' nothing. Val reads only leading digits ("12abc" gives 12) and gives 0 for empty
+			' text, so text with any other character is refused too: what is stored is digits
+			' alone, which the CInt calls below and at start read as Val does.
+			If txtDelay.Text Like "*[!0-9]*" Or Val(txtDelay.Text) < 2 Or Val(txtDelay.Text) > 99 Then
 				MsgBox("Delay value must be from 2 to 99 seconds.", MsgBoxStyle.OkOnly, "Input Error")
 				Exit Sub
 			End If
 
-			If Val(txtAttempts.Text) < 2 Or Val(txtAttempts.Text) > 99 Then
+			If txtAttempts.Text Like "*[!0-9]*" Or Val(txtAttempts.Text) < 2 Or Val(txtAttempts.Text) > 99 Then
 				MsgBox("Attempts before delay must be from 2 to 99.", MsgBoxStyle.OkOnly, "Input Error")
 				Exit Sub
 			End If
 
-			If Val(txtDestroy.Text) < 3 Or Val(txtDestroy.Text) > 99 Then
+			If txtDestroy.Text Like "*[!0-9]*" Or Val(txtDestroy.Text) < 3 Or Val(txtDestroy.Text) > 99 Then
 				MsgBox("Attempts before destroying data must be from 3 to 99.", MsgBoxStyle.OkOnly, "Input Error")
 				Exit Sub
 			End If
 
-			If Val(txtLock.Text) < 2 Or Val(txtLock.Text) > 999 Then
+			If txtLock.Text Like "*[!0-9]*" Or Val(txtLock.Text) < 2 Or Val(txtLock.Text) > 999 Then
                 MsgBox("Inactivity timeout value must be from 2 to 999 minutes.", MsgBoxStyle.OkOnly, "Input Error")
                 Exit Sub
             End If
@@ -73,9 +74,10 @@ Friend Class frmPreferences
 
         Catch excep As Exception
 			ShowError(excep, "cmdSave_Click")
-		Finally
-			Me.Close()
 		End Try
+		' Closed here, not in a Finally: a refused entry leaves by Exit Sub and keeps the dialog
+		' open with the user's edits, to be corrected.
+		Me.Close()
 	End Sub
 	
 	Private Sub frmPreferences_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load

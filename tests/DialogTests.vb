@@ -61,14 +61,13 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub PreferencesRefuseAnOutOfRangeValueAndReopenWithTheStoredOnes()
+    Public Sub PreferencesRefuseAnOutOfRangeOrPartNumberValueKeepingTheDialogOpenAndReopenWithTheStoredOnes()
         SaveRecords(FreshDataFolder(), "Alpha")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
         Dim shown As New List(Of String)
-        Dim refusedSaved As String = Nothing
+        Dim stored As New List(Of String)
+        Dim closedOn As New List(Of String)
         Answering(Sub()
-                      main.mnuPreferences.PerformClick()
-                      refusedSaved = CommonMod.get_pref("InfoSafePrefs", "delsec")
                       main.mnuPreferences.PerformClick()
                       main.mnuPreferences.PerformClick()
                   End Sub,
@@ -76,14 +75,19 @@ Public Class DialogTests
                       Dim prefs As InfoSafePlus.frmPreferences = TryCast(f, InfoSafePlus.frmPreferences)
                       If prefs Is Nothing Then Return
                       shown.Add(prefs.txtDelay.Text)
-                      If shown.Count = 3 Then prefs.cmdCancel.PerformClick() : Return
-                      prefs.txtDelay.Text = CStr(shown.Count) ' 1 is refused, 2 is kept
+                      If shown.Count = 2 Then prefs.cmdCancel.PerformClick() : Return
+                      AddHandler prefs.FormClosing, Sub() closedOn.Add(prefs.txtDelay.Text)
                       prefs.txtLock.Text = "2"
-                      prefs.cmdSave.PerformClick()
+                      For Each delay As String In {"1", "12abc", "2"} ' each refused one is typed over
+                          prefs.txtDelay.Text = delay
+                          prefs.cmdSave.PerformClick()
+                          stored.Add(CommonMod.get_pref("InfoSafePrefs", "delsec"))
+                      Next
                   End Sub)
 
-        Assert.Equal("", refusedSaved)
-        Assert.Equal({"10", "10", "2"}, shown)
+        Assert.Equal({"", "", "2"}, stored)
+        Assert.Equal({"2"}, closedOn)
+        Assert.Equal({"10", "2"}, shown)
         Assert.Equal("2", CommonMod.get_pref("InfoSafePrefs", "lock"))
         Assert.Equal(2 * 60 * 1000, main.cmpIdleTimer.SystemInterval)
     End Sub
