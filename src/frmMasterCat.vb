@@ -230,9 +230,10 @@ Friend Class frmMasterCat
             '
             If gridMaster.RowSel < 1 Then Exit Sub
             '
+            ' Cleared first, so that a NULL column, which is skipped below since converting DBNull
+            ' to a string throws, leaves its box empty and not with the previous row's name.
+            cmdClear_Click(eventSender, eventArgs)
             txtCat.Text = gridMaster.GetData(gridMaster.RowSel, 0)
-            ' A NULL column leaves the combo box text as it was, since converting DBNull to a
-            ' string throws.
             If gridMaster.GetData(gridMaster.RowSel, 1) IsNot DBNull.Value Then
                 cboField1.Text = gridMaster.GetData(gridMaster.RowSel, 1)
             End If
@@ -480,8 +481,8 @@ Friend Class frmMasterCat
 
     ''' <summary>
     ''' Clears first so the form is in Add mode, then prefills a renamed copy; saving it creates a
-    ''' new entry. MaxLength only limits typing, so the name plus " - Copy" can exceed 25
-    ''' characters.
+    ''' new entry. A NULL field column copies as an empty box (DBNull's text is empty). MaxLength
+    ''' only limits typing, so the name plus " - Copy" can exceed 25 characters.
     ''' </summary>
     Private Sub btnCopyCat_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles btnCopyCat.Click
         '
@@ -492,18 +493,18 @@ Friend Class frmMasterCat
             cmdClear_Click(eventSender, eventArgs)
             '
             txtCat.Text = gridMaster.GetData(gridMaster.RowSel, 0) & " - Copy"
-            cboField1.Text = gridMaster.GetData(gridMaster.RowSel, 1)
-            cboField2.Text = gridMaster.GetData(gridMaster.RowSel, 2)
-            cboField3.Text = gridMaster.GetData(gridMaster.RowSel, 3)
-            cboField4.Text = gridMaster.GetData(gridMaster.RowSel, 4)
-            cboField5.Text = gridMaster.GetData(gridMaster.RowSel, 5)
-            cboField6.Text = gridMaster.GetData(gridMaster.RowSel, 6)
-            cboField7.Text = gridMaster.GetData(gridMaster.RowSel, 7)
-            cboField8.Text = gridMaster.GetData(gridMaster.RowSel, 8)
-            cboField9.Text = gridMaster.GetData(gridMaster.RowSel, 9)
-            cboField10.Text = gridMaster.GetData(gridMaster.RowSel, 10)
-            cboField11.Text = gridMaster.GetData(gridMaster.RowSel, 11)
-            cboField12.Text = gridMaster.GetData(gridMaster.RowSel, 12)
+            cboField1.Text = gridMaster.GetData(gridMaster.RowSel, 1).ToString()
+            cboField2.Text = gridMaster.GetData(gridMaster.RowSel, 2).ToString()
+            cboField3.Text = gridMaster.GetData(gridMaster.RowSel, 3).ToString()
+            cboField4.Text = gridMaster.GetData(gridMaster.RowSel, 4).ToString()
+            cboField5.Text = gridMaster.GetData(gridMaster.RowSel, 5).ToString()
+            cboField6.Text = gridMaster.GetData(gridMaster.RowSel, 6).ToString()
+            cboField7.Text = gridMaster.GetData(gridMaster.RowSel, 7).ToString()
+            cboField8.Text = gridMaster.GetData(gridMaster.RowSel, 8).ToString()
+            cboField9.Text = gridMaster.GetData(gridMaster.RowSel, 9).ToString()
+            cboField10.Text = gridMaster.GetData(gridMaster.RowSel, 10).ToString()
+            cboField11.Text = gridMaster.GetData(gridMaster.RowSel, 11).ToString()
+            cboField12.Text = gridMaster.GetData(gridMaster.RowSel, 12).ToString()
             txtCat.Focus()
             '
         Catch ex As Exception

@@ -221,4 +221,30 @@ Public Class MasterListTests
         main.cboCat.Text = "Gym Locker - Copy"
         Assert.Equal("Title Password", main.cboField0.Text & " " & main.cboField1.Text)
     End Sub
+
+    <Fact>
+    Public Sub CategoryWithNullFieldsIsCopiedAndEditedAfterAnotherWithItsOwnFields()
+        FreshDataFolder()
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        ' as a category of an older list holds them: Fields 5 to 8 null, then Note
+        CommonMod.cmd.CommandText = "UPDATE InfoSafeCat SET Field5=NULL, Field6=NULL, Field7=NULL, Field8=NULL WHERE [Key]='web logins'"
+        CommonMod.cmd.ExecuteNonQuery()
+
+        Answering(Sub() main.mnuCat.PerformClick(),
+                  Sub(f)
+                      Dim master As InfoSafePlus.frmMasterCat = TryCast(f, InfoSafePlus.frmMasterCat)
+                      If master Is Nothing Then Return
+                      master.gridMaster.RowSel = master.gridMaster.FindRow("Web Logins", 1, 0, True)
+                      master.btnCopyCat.PerformClick()
+                      master.cmdAdd.PerformClick()
+                      For Each cat As String In {"Bank Accounts", "Web Logins"}
+                          master.gridMaster.RowSel = master.gridMaster.FindRow(cat, 1, 0, True)
+                          master.menuEdit.PerformClick()
+                      Next
+                      master.cmdAdd.PerformClick() ' Update, the name unchanged
+                      master.cmdSave.PerformClick()
+                  End Sub)
+
+        Assert.Equal({",Note", ",Note"}, RecordValues("ifnull(Field5,'') || ',' || Field9", "InfoSafeCat WHERE [Key] LIKE 'web%'"))
+    End Sub
 End Class
