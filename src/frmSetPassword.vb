@@ -135,9 +135,10 @@ Friend Class frmSetPassword
 
         Catch exc As Exception
             ShowError(exc, "cmdPasswordOK_Click")
-        Finally
-            Me.Close()
         End Try
+        ' Closed here, not in a Finally: a refusal above leaves by Exit Sub and keeps the dialog
+        ' open for the user to try again.
+        Me.Close()
 
     End Sub
 End Class

@@ -120,10 +120,10 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub ChangePasswordReopenedAfterARefusalSavesThePasswordTyped()
+    Public Sub ChangePasswordRefusedIsTriedAgainInTheSameDialogAndReopensEmpty()
         SaveRecords(FreshDataFolder(), "Alpha")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
-        Dim current As New Queue(Of String)({"wrong", ""})
+        Dim opened As Integer
         Answering(Sub()
                       main.mnuPassword.PerformClick()
                       main.mnuPassword.PerformClick()
@@ -131,15 +131,19 @@ Public Class DialogTests
                   Sub(f)
                       Dim dialog As InfoSafePlus.frmSetPassword = TryCast(f, InfoSafePlus.frmSetPassword)
                       If dialog Is Nothing Then Return
+                      opened += 1
+                      Dim newPassword As String = If(opened = 1, "Green7", "Blue8")
                       ' typed after what the boxes show
-                      dialog.txtCurrPW.AppendText(current.Dequeue())
-                      dialog.txtNewPW0.AppendText("Green7")
-                      dialog.txtNewPW1.AppendText("Green7")
+                      dialog.txtCurrPW.AppendText(If(opened = 1, "wrong", "Green7"))
+                      dialog.txtNewPW0.AppendText(newPassword)
+                      dialog.txtNewPW1.AppendText(newPassword)
                       dialog.cmdPasswordOK.PerformClick()
+                      If opened = 1 Then dialog.cmdPasswordOK.PerformClick() ' again, the refused box emptied: none is set
+                      If dialog.Visible Then dialog.Close() ' as its close box would
                   End Sub)
 
-        Assert.Empty(current)
-        Assert.Equal("Green7", Module1.currPW)
+        Assert.Equal(2, opened)
+        Assert.Equal("Blue8", Module1.currPW)
     End Sub
 
     <Fact>

@@ -41,6 +41,7 @@ Public Class PasswordTests
                       dialog.txtNewPW0.Text = newPassword
                       dialog.txtNewPW1.Text = newPassword
                       dialog.cmdPasswordOK.PerformClick()
+                      If dialog.Visible Then dialog.Close() ' a refused change given up with the close box
                   End Sub)
     End Sub
 
