@@ -102,19 +102,23 @@ Friend Class frmAbout
     End Sub
 
     ''' <summary>
-    ''' Copies the whole txtInfo text; the confirmation box shows from Finally, after either
-    ''' attempt.
+    ''' Copies the whole txtInfo text; the confirmation box shows after either attempt has
+    ''' copied. When the retry fails too, its error is shown instead.
     ''' </summary>
     Private Sub btnCopyInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopyInfo.Click
         Try
             My.Computer.Clipboard.Clear()
             My.Computer.Clipboard.SetText(txtInfo.Text)
         Catch ex As Exception
-            ' Retry with a leading notice; an exception here is not caught in this method.
-            My.Computer.Clipboard.SetText("Unable to copy error information." & vbCrLf & vbCrLf & txtInfo.Text)
-        Finally
-            MsgBox("Program information has been copied to the clipboard." & vbCrLf & vbCrLf & "To send this information to support, do a Paste into a new email.", MsgBoxStyle.OkOnly, "Information Copied to Clipboard")
+            ' Retry with a leading notice.
+            Try
+                My.Computer.Clipboard.SetText("Unable to copy error information." & vbCrLf & vbCrLf & txtInfo.Text)
+            Catch retryEx As Exception
+                ShowError(retryEx, "btnCopyInfo_Click")
+                Exit Sub
+            End Try
         End Try
+        MsgBox("Program information has been copied to the clipboard." & vbCrLf & vbCrLf & "To send this information to support, do a Paste into a new email.", MsgBoxStyle.OkOnly, "Information Copied to Clipboard")
 
     End Sub
 End Class
