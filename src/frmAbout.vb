@@ -75,19 +75,23 @@ Friend Class frmAbout
                 Me.txtInfo.Text &= "HKLM\app_path: " & CStr(myKey.GetValue("app_path", "")) & vbCrLf
                 Me.txtInfo.Text &= "HKLM\install_date: " & CStr(myKey.GetValue("install_date", "")) & vbCrLf
                 Me.txtInfo.Text &= "HKLM\install_type: " & CStr(myKey.GetValue("install_type", "")) & vbCrLf
+                myKey.Close()
             End If
 
             myKey = Registry.CurrentUser.OpenSubKey("Software\QuareNo\InfoSafe")
             If Not myKey Is Nothing Then
                 Me.txtInfo.Text &= "HKCU\install_date: " & CStr(myKey.GetValue("install_date", "")) & vbCrLf
                 Me.txtInfo.Text &= "HKCU\install_type: " & CStr(myKey.GetValue("install_type", "")) & vbCrLf
+                myKey.Close()
             End If
 
-            ' The DSN line is only looked for on Palm installs.
+            ' The DSN line is only looked for on Palm installs. MakeDSN keeps DBQ in the DSN's own
+            ' key; "ODBC Data Sources" holds only its name.
             If InstallType = "Palm" Then
-                myKey = Registry.CurrentUser.OpenSubKey("Software\ODBC\ODBC.INI\ODBC Data Sources\InfoSafePlus")
+                myKey = Registry.CurrentUser.OpenSubKey("Software\ODBC\ODBC.INI\InfoSafePlus")
                 If Not myKey Is Nothing Then
                     Me.txtInfo.Text &= "ODBC DSN File: " & myKey.GetValue("DBQ").ToString & vbCrLf
+                    myKey.Close()
                 End If
             End If
 

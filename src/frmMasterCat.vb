@@ -143,12 +143,12 @@ Friend Class frmMasterCat
 					Case "cat"
 						' Rows.Count includes the header row, so Rows.Count - 1 is the number of
 						' listed entries.
-						If gridMaster.Rows.Count - 1 >= 49 Then
+						If gridMaster.Rows.Count - 1 >= 50 Then
 							result = MsgBox("The maximum number of Categories is " & Format(50, "0") & ".", MsgBoxStyle.OkOnly, "Maximum Categories")
 							Exit Sub
 						End If
 					Case "field"
-						If gridMaster.Rows.Count - 1 >= 99 Then
+						If gridMaster.Rows.Count - 1 >= 100 Then
 							result = MsgBox("The maximum number of Fields is " & Format(100, "0") & ".", MsgBoxStyle.OkOnly, "Maximum Fields")
 							Exit Sub
 						End If
@@ -206,6 +206,8 @@ Friend Class frmMasterCat
 				End If
 				rdr.Close()
 				ret = cmd2.ExecuteNonQuery()
+			Else
+				rdr.Close()
 			End If
 			
 			tempitem = gridMaster.RowSel ' use the DISPLAY - position in grid

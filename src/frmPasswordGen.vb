@@ -34,6 +34,11 @@ Friend Class frmPasswordGen
                 MsgBox("No options were selected. Please check the desired option boxes.", MsgBoxStyle.OkOnly, "No Options Selected")
                 Exit Sub
             End If
+            ' An empty or zero length would give an empty password, which the clipboard refuses.
+            If Val(cboLength.Text) < 1 Then
+                MsgBox("No length was selected. Please choose the password length.", MsgBoxStyle.OkOnly, "No Length Selected")
+                Exit Sub
+            End If
 
             'password generator
             While Len(szPASSWORD) < Val(cboLength.Text)

@@ -71,6 +71,7 @@ Friend Class frmPreferences
             ' CreateSubKey creates the key on first save and opens it when it already exists.
             oKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\QuareNo\InfoSafe")
             oKey.SetValue("sync_mode", sync_mode)
+            oKey.Close()
 
         Catch excep As Exception
 			ShowError(excep, "cmdSave_Click")
@@ -122,6 +123,7 @@ Friend Class frmPreferences
             ' unrecognised value falls back to Normal Synchronization.
             If oKey IsNot Nothing Then
                 sync_mode = CStr(oKey.GetValue("sync_mode", "normal"))
+                oKey.Close()
             End If
             If sync_mode = "device_overwrites" Then
                 cboSyncMode.SelectedIndex = 2

@@ -6,6 +6,7 @@ Friend Class frmSetPassword
 	
 	
     Private Sub cmdPasswordOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPasswordOK.Click
+        Dim rs As OleDb.OleDbDataReader = Nothing
         Try
 
             'Saves the new Password
@@ -60,7 +61,6 @@ Friend Class frmSetPassword
             'Change the master PW field in InfoSafePrefs table
             save_pref("InfoSafePrefs", pw_fKey, "", encode("f8Xei94jWpb95nDzlJ(+Gwqx3UqsmGC38ZpfELl"))
 
-            Dim rs As OleDb.OleDbDataReader
             cmd.CommandText = "SELECT * FROM InfoSafeMain WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
             rs = cmd.ExecuteReader
             If rs.HasRows Then
@@ -135,6 +135,8 @@ Friend Class frmSetPassword
 
         Catch exc As Exception
             ShowError(exc, "cmdPasswordOK_Click")
+            ' The reader on the shared connection is not left open after a failure.
+            If rs IsNot Nothing Then rs.Close()
         End Try
         ' Closed here, not in a Finally: a refusal above leaves by Exit Sub and keeps the dialog
         ' open for the user to try again.
