@@ -68,12 +68,13 @@ Friend Class frmSearch
 
 		Try
 			
-			' Set the search variables - the first several lines take the user input and
-			' check for an apostrophe to prevent problems in the SQL statement.
-			SearchText(0) = FixQuote(Trim(cboText0.Text)).ToLower()
+			' Set the search variables - the first several lines take the user input as typed:
+			' the rows are compared one by one after decoding, and the caller doubles any
+			' apostrophe where it writes the text into an SQL string, so a quote stays a quote.
+			SearchText(0) = Trim(cboText0.Text).ToLower()
 			SearchField(0) = cboSearch0.Text
 			SearchType(0) = cboType0.Text
-			SearchText(1) = FixQuote(Trim(cboText1.Text)).ToLower()
+			SearchText(1) = Trim(cboText1.Text).ToLower()
 			SearchField(1) = cboSearch1.Text
 			SearchType(1) = cboType1.Text
 

@@ -78,13 +78,13 @@ Public Class RecordEditTests
     End Sub
 
     <Fact>
-    Public Sub SearchFindsACategoryAndOneTermWithOrFindsOnlyItsRecords()
-        SaveRecords(FreshDataFolder(), "Amex", "Bank")
+    Public Sub SearchFindsACategoryAndOneTermWithOrFindsOnlyItsRecordsAndTextWithAnApostrophe()
+        SaveRecords(FreshDataFolder(), "Joe's Amex", "Bank")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
-        CommonMod.cmd.CommandText = "UPDATE InfoSafeMain SET Category='Credit Cards' WHERE [Key]='amex'"
+        CommonMod.cmd.CommandText = "UPDATE InfoSafeMain SET Category='Credit Cards' WHERE Value0 LIKE 'Joe%'"
         CommonMod.cmd.ExecuteNonQuery()
 
-        For Each search As String() In {New String() {"Category", "Equals", "Credit Cards"}, New String() {"Any Field", "Contains", "amex"}}
+        For Each search As String() In {New String() {"Category", "Equals", "Credit Cards"}, New String() {"Any Field", "Contains", "amex"}, New String() {"Any Field", "Contains", "Joe's"}}
             Answering(Sub() main.mnuSearch.PerformClick(),
                       Sub(f)
                           Dim dialog As InfoSafePlus.frmSearch = TryCast(f, InfoSafePlus.frmSearch)
@@ -98,7 +98,7 @@ Public Class RecordEditTests
                       End Sub)
 
             Assert.Equal("Search Results: 1 records", main._StatusBar1_Panel1.Text)
-            Assert.Equal("Amex", main.gridMain.GetData(1, 0))
+            Assert.Equal("Joe's Amex", main.gridMain.GetData(1, 0))
         Next
     End Sub
 End Class
