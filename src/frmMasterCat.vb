@@ -115,6 +115,9 @@ Friend Class frmMasterCat
 				' row is deleted and a fresh row is added, at status 8 outside "Win" installs.
 				' Only a matching key is updated in place.
 				If Not key = lblKey.Text Then
+					' A key that another listed entry has would not be added, so the edited entry is
+					' kept and nothing is saved, rather than deleted for an add that cannot happen.
+					If gridMaster.FindRow(key, 1, 13, True) > 0 Then Exit Sub
 					delete_master(lblKey.Text)
 					If Not InstallType = "Win" Then perm = 8
 					If activeDB = "field" Then

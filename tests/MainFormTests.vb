@@ -171,7 +171,7 @@ Public Class MasterListTests
     End Sub
 
     <Fact>
-    Public Sub FieldNameEditedInTheMasterListIsRenamedInPlace()
+    Public Sub FieldNameEditedInTheMasterListIsRenamedInPlaceAndKeptWhenGivenAnothersName()
         FreshDataFolder()
         Dim main As InfoSafePlus.MainForm = StartMainForm()
 
@@ -183,12 +183,17 @@ Public Class MasterListTests
                       master.menuEdit.PerformClick()
                       master.txtCat.Text = "Pin" ' the same key: the row is updated, not replaced
                       master.cmdAdd.PerformClick()
+                      master.gridMaster.RowSel = master.gridMaster.FindRow("Phone", 1, 0, True)
+                      master.menuEdit.PerformClick()
+                      master.txtCat.Text = "PIN" ' another's key: nothing is saved
+                      master.cmdAdd.PerformClick()
                       master.cmdSave.PerformClick()
                   End Sub)
 
         Dim names As IEnumerable(Of String) = main.cboField0.Items.Cast(Of Object).Select(Function(o) o.ToString())
         Assert.Contains("Pin", names)
         Assert.DoesNotContain("PIN", names)
+        Assert.Contains("Phone", names)
     End Sub
 
     <Fact>
