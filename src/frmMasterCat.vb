@@ -115,6 +115,9 @@ Friend Class frmMasterCat
 				' row is deleted and a fresh row is added, at status 8 outside "Win" installs.
 				' Only a matching key is updated in place.
 				If Not key = lblKey.Text Then
+					' A key that another listed entry has would not be added, so the edited entry is
+					' kept and nothing is saved, rather than deleted for an add that cannot happen.
+					If gridMaster.FindRow(key, 1, 13, True) > 0 Then Exit Sub
 					delete_master(lblKey.Text)
 					If Not InstallType = "Win" Then perm = 8
 					If activeDB = "field" Then
@@ -143,12 +146,12 @@ Friend Class frmMasterCat
 					Case "cat"
 						' Rows.Count includes the header row, so Rows.Count - 1 is the number of
 						' listed entries.
-						If gridMaster.Rows.Count - 1 >= 49 Then
+						If gridMaster.Rows.Count - 1 >= 50 Then
 							result = MsgBox("The maximum number of Categories is " & Format(50, "0") & ".", MsgBoxStyle.OkOnly, "Maximum Categories")
 							Exit Sub
 						End If
 					Case "field"
-						If gridMaster.Rows.Count - 1 >= 99 Then
+						If gridMaster.Rows.Count - 1 >= 100 Then
 							result = MsgBox("The maximum number of Fields is " & Format(100, "0") & ".", MsgBoxStyle.OkOnly, "Maximum Fields")
 							Exit Sub
 						End If
@@ -206,6 +209,8 @@ Friend Class frmMasterCat
 				End If
 				rdr.Close()
 				ret = cmd2.ExecuteNonQuery()
+			Else
+				rdr.Close()
 			End If
 			
 			tempitem = gridMaster.RowSel ' use the DISPLAY - position in grid
@@ -230,9 +235,10 @@ Friend Class frmMasterCat
             '
             If gridMaster.RowSel < 1 Then Exit Sub
             '
+            ' Cleared first, so that a NULL column, which is skipped below since converting DBNull
+            ' to a string throws, leaves its box empty and not with the previous row's name.
+            cmdClear_Click(eventSender, eventArgs)
             txtCat.Text = gridMaster.GetData(gridMaster.RowSel, 0)
-            ' A NULL column leaves the combo box text as it was, since converting DBNull to a
-            ' string throws.
             If gridMaster.GetData(gridMaster.RowSel, 1) IsNot DBNull.Value Then
                 cboField1.Text = gridMaster.GetData(gridMaster.RowSel, 1)
             End If
@@ -480,8 +486,8 @@ Friend Class frmMasterCat
 
     ''' <summary>
     ''' Clears first so the form is in Add mode, then prefills a renamed copy; saving it creates a
-    ''' new entry. MaxLength only limits typing, so the name plus " - Copy" can exceed 25
-    ''' characters.
+    ''' new entry. A NULL field column copies as an empty box (DBNull's text is empty). MaxLength
+    ''' only limits typing, so the name plus " - Copy" can exceed 25 characters.
     ''' </summary>
     Private Sub btnCopyCat_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles btnCopyCat.Click
         '
@@ -492,18 +498,18 @@ Friend Class frmMasterCat
             cmdClear_Click(eventSender, eventArgs)
             '
             txtCat.Text = gridMaster.GetData(gridMaster.RowSel, 0) & " - Copy"
-            cboField1.Text = gridMaster.GetData(gridMaster.RowSel, 1)
-            cboField2.Text = gridMaster.GetData(gridMaster.RowSel, 2)
-            cboField3.Text = gridMaster.GetData(gridMaster.RowSel, 3)
-            cboField4.Text = gridMaster.GetData(gridMaster.RowSel, 4)
-            cboField5.Text = gridMaster.GetData(gridMaster.RowSel, 5)
-            cboField6.Text = gridMaster.GetData(gridMaster.RowSel, 6)
-            cboField7.Text = gridMaster.GetData(gridMaster.RowSel, 7)
-            cboField8.Text = gridMaster.GetData(gridMaster.RowSel, 8)
-            cboField9.Text = gridMaster.GetData(gridMaster.RowSel, 9)
-            cboField10.Text = gridMaster.GetData(gridMaster.RowSel, 10)
-            cboField11.Text = gridMaster.GetData(gridMaster.RowSel, 11)
-            cboField12.Text = gridMaster.GetData(gridMaster.RowSel, 12)
+            cboField1.Text = gridMaster.GetData(gridMaster.RowSel, 1).ToString()
+            cboField2.Text = gridMaster.GetData(gridMaster.RowSel, 2).ToString()
+            cboField3.Text = gridMaster.GetData(gridMaster.RowSel, 3).ToString()
+            cboField4.Text = gridMaster.GetData(gridMaster.RowSel, 4).ToString()
+            cboField5.Text = gridMaster.GetData(gridMaster.RowSel, 5).ToString()
+            cboField6.Text = gridMaster.GetData(gridMaster.RowSel, 6).ToString()
+            cboField7.Text = gridMaster.GetData(gridMaster.RowSel, 7).ToString()
+            cboField8.Text = gridMaster.GetData(gridMaster.RowSel, 8).ToString()
+            cboField9.Text = gridMaster.GetData(gridMaster.RowSel, 9).ToString()
+            cboField10.Text = gridMaster.GetData(gridMaster.RowSel, 10).ToString()
+            cboField11.Text = gridMaster.GetData(gridMaster.RowSel, 11).ToString()
+            cboField12.Text = gridMaster.GetData(gridMaster.RowSel, 12).ToString()
             txtCat.Focus()
             '
         Catch ex As Exception

@@ -6,6 +6,7 @@ Friend Class frmSetPassword
 	
 	
     Private Sub cmdPasswordOK_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPasswordOK.Click
+        Dim rs As OleDb.OleDbDataReader = Nothing
         Try
 
             'Saves the new Password
@@ -60,7 +61,6 @@ Friend Class frmSetPassword
             'Change the master PW field in InfoSafePrefs table
             save_pref("InfoSafePrefs", pw_fKey, "", encode("f8Xei94jWpb95nDzlJ(+Gwqx3UqsmGC38ZpfELl"))
 
-            Dim rs As OleDb.OleDbDataReader
             cmd.CommandText = "SELECT * FROM InfoSafeMain WHERE REC_STATUS <> 2 ORDER BY [Key] ASC"
             rs = cmd.ExecuteReader
             If rs.HasRows Then
@@ -101,10 +101,12 @@ Friend Class frmSetPassword
                     key31 = decode(rs.GetString(22))
 
                     key14 = decode(rs.GetString(23))
-                    key15 = decode(rs.GetString(24))
-                    key32 = decode(rs.GetString(25))
-                    key33 = decode(rs.GetString(26))
-                    key34 = decode(rs.GetString(27))
+                    ' The last four columns may be null, as ShowFields allows; a null one reads as
+                    ' empty instead of stopping the loop with the password already switched.
+                    key15 = decode(rs.GetValue(24).ToString)
+                    key32 = decode(rs.GetValue(25).ToString)
+                    key33 = decode(rs.GetValue(26).ToString)
+                    key34 = decode(rs.GetValue(27).ToString)
 
                     If KeyType = 0 Then KeyType = 4
 
@@ -133,9 +135,12 @@ Friend Class frmSetPassword
 
         Catch exc As Exception
             ShowError(exc, "cmdPasswordOK_Click")
-        Finally
-            Me.Close()
+            ' The reader on the shared connection is not left open after a failure.
+            If rs IsNot Nothing Then rs.Close()
         End Try
+        ' Closed here, not in a Finally: a refusal above leaves by Exit Sub and keeps the dialog
+        ' open for the user to try again.
+        Me.Close()
 
     End Sub
 End Class

@@ -61,14 +61,13 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub PreferencesRefuseAnOutOfRangeValueAndReopenWithTheStoredOnes()
+    Public Sub PreferencesRefuseAnOutOfRangeOrPartNumberValueKeepingTheDialogOpenAndReopenWithTheStoredOnes()
         SaveRecords(FreshDataFolder(), "Alpha")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
         Dim shown As New List(Of String)
-        Dim refusedSaved As String = Nothing
+        Dim stored As New List(Of String)
+        Dim closedOn As New List(Of String)
         Answering(Sub()
-                      main.mnuPreferences.PerformClick()
-                      refusedSaved = CommonMod.get_pref("InfoSafePrefs", "delsec")
                       main.mnuPreferences.PerformClick()
                       main.mnuPreferences.PerformClick()
                   End Sub,
@@ -76,14 +75,19 @@ Public Class DialogTests
                       Dim prefs As InfoSafePlus.frmPreferences = TryCast(f, InfoSafePlus.frmPreferences)
                       If prefs Is Nothing Then Return
                       shown.Add(prefs.txtDelay.Text)
-                      If shown.Count = 3 Then prefs.cmdCancel.PerformClick() : Return
-                      prefs.txtDelay.Text = CStr(shown.Count) ' 1 is refused, 2 is kept
+                      If shown.Count = 2 Then prefs.cmdCancel.PerformClick() : Return
+                      AddHandler prefs.FormClosing, Sub() closedOn.Add(prefs.txtDelay.Text)
                       prefs.txtLock.Text = "2"
-                      prefs.cmdSave.PerformClick()
+                      For Each delay As String In {"1", "12abc", "2"} ' each refused one is typed over
+                          prefs.txtDelay.Text = delay
+                          prefs.cmdSave.PerformClick()
+                          stored.Add(CommonMod.get_pref("InfoSafePrefs", "delsec"))
+                      Next
                   End Sub)
 
-        Assert.Equal("", refusedSaved)
-        Assert.Equal({"10", "10", "2"}, shown)
+        Assert.Equal({"", "", "2"}, stored)
+        Assert.Equal({"2"}, closedOn)
+        Assert.Equal({"10", "2"}, shown)
         Assert.Equal("2", CommonMod.get_pref("InfoSafePrefs", "lock"))
         Assert.Equal(2 * 60 * 1000, main.cmpIdleTimer.SystemInterval)
     End Sub
@@ -116,10 +120,10 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub ChangePasswordReopenedAfterARefusalSavesThePasswordTyped()
+    Public Sub ChangePasswordRefusedIsTriedAgainInTheSameDialogAndReopensEmpty()
         SaveRecords(FreshDataFolder(), "Alpha")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
-        Dim current As New Queue(Of String)({"wrong", ""})
+        Dim opened As Integer
         Answering(Sub()
                       main.mnuPassword.PerformClick()
                       main.mnuPassword.PerformClick()
@@ -127,15 +131,19 @@ Public Class DialogTests
                   Sub(f)
                       Dim dialog As InfoSafePlus.frmSetPassword = TryCast(f, InfoSafePlus.frmSetPassword)
                       If dialog Is Nothing Then Return
+                      opened += 1
+                      Dim newPassword As String = If(opened = 1, "Green7", "Blue8")
                       ' typed after what the boxes show
-                      dialog.txtCurrPW.AppendText(current.Dequeue())
-                      dialog.txtNewPW0.AppendText("Green7")
-                      dialog.txtNewPW1.AppendText("Green7")
+                      dialog.txtCurrPW.AppendText(If(opened = 1, "wrong", "Green7"))
+                      dialog.txtNewPW0.AppendText(newPassword)
+                      dialog.txtNewPW1.AppendText(newPassword)
                       dialog.cmdPasswordOK.PerformClick()
+                      If opened = 1 Then dialog.cmdPasswordOK.PerformClick() ' again, the refused box emptied: none is set
+                      If dialog.Visible Then dialog.Close() ' as its close box would
                   End Sub)
 
-        Assert.Empty(current)
-        Assert.Equal("Green7", Module1.currPW)
+        Assert.Equal(2, opened)
+        Assert.Equal("Blue8", Module1.currPW)
     End Sub
 
     <Fact>

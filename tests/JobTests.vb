@@ -41,6 +41,7 @@ Public Class PasswordTests
                       dialog.txtNewPW0.Text = newPassword
                       dialog.txtNewPW1.Text = newPassword
                       dialog.cmdPasswordOK.PerformClick()
+                      If dialog.Visible Then dialog.Close() ' a refused change given up with the close box
                   End Sub)
     End Sub
 
@@ -48,6 +49,9 @@ Public Class PasswordTests
     Public Sub ChangePasswordReencodesTheRecordsRefusesAWrongOldOneAndClears()
         SaveRecords(FreshDataFolder(), "My Bank")
         Dim main As InfoSafePlus.MainForm = StartMainForm()
+        ' as a record of an older data file holds them: the last label and value are null
+        CommonMod.cmd.CommandText = "UPDATE InfoSafeMain SET Label11=NULL, Value11=NULL"
+        CommonMod.cmd.ExecuteNonQuery()
         ChangePassword(main, "", "secret")
         Passwords.Enqueue("secret")
         main = StartMainForm()

@@ -197,7 +197,7 @@ Public Class MasterListTests
     End Sub
 
     <Fact>
-    Public Sub FieldNameEditedInTheMasterListIsRenamedInPlace()
+    Public Sub FieldNameEditedInTheMasterListIsRenamedInPlaceAndKeptWhenGivenAnothersName()
         FreshDataFolder()
         Dim main As InfoSafePlus.MainForm = StartMainForm()
 
@@ -209,12 +209,17 @@ Public Class MasterListTests
                       master.menuEdit.PerformClick()
                       master.txtCat.Text = "Pin" ' the same key: the row is updated, not replaced
                       master.cmdAdd.PerformClick()
+                      master.gridMaster.RowSel = master.gridMaster.FindRow("Phone", 1, 0, True)
+                      master.menuEdit.PerformClick()
+                      master.txtCat.Text = "PIN" ' another's key: nothing is saved
+                      master.cmdAdd.PerformClick()
                       master.cmdSave.PerformClick()
                   End Sub)
 
         Dim names As IEnumerable(Of String) = main.cboField0.Items.Cast(Of Object).Select(Function(o) o.ToString())
         Assert.Contains("Pin", names)
         Assert.DoesNotContain("PIN", names)
+        Assert.Contains("Phone", names)
     End Sub
 
     <Fact>
@@ -246,5 +251,31 @@ Public Class MasterListTests
         main.mnuAddNew.PerformClick()
         main.cboCat.Text = "Gym Locker - Copy"
         Assert.Equal("Title Password", main.cboField0.Text & " " & main.cboField1.Text)
+    End Sub
+
+    <Fact>
+    Public Sub CategoryWithNullFieldsIsCopiedAndEditedAfterAnotherWithItsOwnFields()
+        FreshDataFolder()
+        Dim main As InfoSafePlus.MainForm = StartMainForm()
+        ' as a category of an older list holds them: Fields 5 to 8 null, then Note
+        CommonMod.cmd.CommandText = "UPDATE InfoSafeCat SET Field5=NULL, Field6=NULL, Field7=NULL, Field8=NULL WHERE [Key]='web logins'"
+        CommonMod.cmd.ExecuteNonQuery()
+
+        Answering(Sub() main.mnuCat.PerformClick(),
+                  Sub(f)
+                      Dim master As InfoSafePlus.frmMasterCat = TryCast(f, InfoSafePlus.frmMasterCat)
+                      If master Is Nothing Then Return
+                      master.gridMaster.RowSel = master.gridMaster.FindRow("Web Logins", 1, 0, True)
+                      master.btnCopyCat.PerformClick()
+                      master.cmdAdd.PerformClick()
+                      For Each cat As String In {"Bank Accounts", "Web Logins"}
+                          master.gridMaster.RowSel = master.gridMaster.FindRow(cat, 1, 0, True)
+                          master.menuEdit.PerformClick()
+                      Next
+                      master.cmdAdd.PerformClick() ' Update, the name unchanged
+                      master.cmdSave.PerformClick()
+                  End Sub)
+
+        Assert.Equal({",Note", ",Note"}, RecordValues("ifnull(Field5,'') || ',' || Field9", "InfoSafeCat WHERE [Key] LIKE 'web%'"))
     End Sub
 End Class
