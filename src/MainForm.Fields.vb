@@ -2,37 +2,33 @@ Partial Friend Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Each value box and field combo compares its text with one of these variables. The pairs are
-    ''' txtValue0/ph, cboField0/pi, and so on up to txtValue4/pp and cboField4/pq. After that come
-    ''' txtValue5/BA0AA, cboField5/CA0A0, txtValue6/pr, cboField6/ps, txtValue7/pt, cboField7/pu,
-    ''' txtValue8/pv, cboField8/pw, txtValue9/px and cboField9/py. For index 10 the order flips:
-    ''' cboField10/pz, txtValue10/qa. Last are cboField11/B00AA and txtValue11/C00A0. Keep these
-    ''' pairings when adding or renaming fields.
+    ''' The shown record's values and field names as SaveOldVars took them: each value box
+    ''' txtValueN and field combo cboFieldN compares its text with oldValueN or oldFieldN.
     ''' </summary>
-    Dim ph As String
-    Dim pi As String
-    Dim pj As String
-    Dim pk As String
-    Dim pl As String
-    Dim pm As String
-    Dim pn As String
-    Dim po As String
-    Dim pp As String
-    Dim pq As String
-    Dim BA0AA As String
-    Dim CA0A0 As String
-    Dim pr As String
-    Dim ps As String
-    Dim pt As String
-    Dim pu As String
-    Dim pv As String
-    Dim pw As String
-    Dim px As String
-    Dim py As String
-    Dim pz As String
-    Dim qa As String
-    Dim B00AA As String
-    Dim C00A0 As String
+    Dim oldValue0 As String
+    Dim oldField0 As String
+    Dim oldValue1 As String
+    Dim oldField1 As String
+    Dim oldValue2 As String
+    Dim oldField2 As String
+    Dim oldValue3 As String
+    Dim oldField3 As String
+    Dim oldValue4 As String
+    Dim oldField4 As String
+    Dim oldValue5 As String
+    Dim oldField5 As String
+    Dim oldValue6 As String
+    Dim oldField6 As String
+    Dim oldValue7 As String
+    Dim oldField7 As String
+    Dim oldValue8 As String
+    Dim oldField8 As String
+    Dim oldValue9 As String
+    Dim oldField9 As String
+    Dim oldField10 As String
+    Dim oldValue10 As String
+    Dim oldField11 As String
+    Dim oldValue11 As String
 
 
     Private Sub txtValue7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValue7.KeyPress
@@ -140,7 +136,7 @@ Partial Friend Class MainForm
     Private Sub txtValue0_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue0.TextChanged
         sLink(txtValue0.Text, cmdLink0)
 
-        If txtValue0.Text <> ph Then ChangeMode("Edit")
+        If txtValue0.Text <> oldValue0 Then ChangeMode("Edit")
     End Sub
 
     Private Sub cmdLink0_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLink0.Click
@@ -149,7 +145,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue1_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue1.TextChanged
         sLink(txtValue1.Text, cmdLink1)
-        If txtValue1.Text <> pj Then ChangeMode("Edit")
+        If txtValue1.Text <> oldValue1 Then ChangeMode("Edit")
     End Sub
 
     Private Sub cmdLink1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLink1.Click
@@ -158,7 +154,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue2.TextChanged
         sLink(txtValue2.Text, cmdLink2)
-        If txtValue2.Text <> pl Then ChangeMode("Edit")
+        If txtValue2.Text <> oldValue2 Then ChangeMode("Edit")
     End Sub
 
     Private Sub cmdLink2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLink2.Click
@@ -167,7 +163,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue3.TextChanged
         sLink(txtValue3.Text, cmdLink3)
-        If txtValue3.Text <> pn Then ChangeMode("Edit")
+        If txtValue3.Text <> oldValue3 Then ChangeMode("Edit")
     End Sub
 
     Private Sub cmdLink3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdLink3.Click
@@ -177,7 +173,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue4.TextChanged
         sLink(txtValue4.Text, cmdLink4)
-        If txtValue4.Text <> pp Then ChangeMode("Edit")
+        If txtValue4.Text <> oldValue4 Then ChangeMode("Edit")
 
     End Sub
 
@@ -188,7 +184,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue5.TextChanged
         sLink(txtValue5.Text, cmdLink5)
-        If txtValue5.Text <> BA0AA Then ChangeMode("Edit")
+        If txtValue5.Text <> oldValue5 Then ChangeMode("Edit")
 
     End Sub
 
@@ -199,7 +195,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue6.TextChanged
         sLink(txtValue6.Text, cmdLink6)
-        If txtValue6.Text <> pr Then ChangeMode("Edit")
+        If txtValue6.Text <> oldValue6 Then ChangeMode("Edit")
 
     End Sub
 
@@ -210,7 +206,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue7.TextChanged
         sLink(txtValue7.Text, cmdLink7)
-        If txtValue7.Text <> pt Then ChangeMode("Edit")
+        If txtValue7.Text <> oldValue7 Then ChangeMode("Edit")
 
     End Sub
 
@@ -221,7 +217,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue8_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue8.TextChanged
         sLink(txtValue8.Text, cmdLink8)
-        If txtValue8.Text <> pv Then ChangeMode("Edit")
+        If txtValue8.Text <> oldValue8 Then ChangeMode("Edit")
 
     End Sub
 
@@ -232,7 +228,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue9_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue9.TextChanged
         sLink(txtValue9.Text, cmdLink9)
-        If txtValue9.Text <> px Then ChangeMode("Edit")
+        If txtValue9.Text <> oldValue9 Then ChangeMode("Edit")
 
     End Sub
 
@@ -242,7 +238,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue10_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue10.TextChanged
         sLink(txtValue10.Text, cmdLink10)
-        If txtValue10.Text <> qa Then ChangeMode("Edit")
+        If txtValue10.Text <> oldValue10 Then ChangeMode("Edit")
 
     End Sub
 
@@ -253,7 +249,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValue11.TextChanged
         sLink(txtValue11.Text, cmdLink11)
-        If txtValue11.Text <> C00A0 Then ChangeMode("Edit")
+        If txtValue11.Text <> oldValue11 Then ChangeMode("Edit")
 
     End Sub
 
@@ -301,63 +297,63 @@ Partial Friend Class MainForm
     ''' name switches to Edit mode.
     ''' </summary>
     Private Sub cboField0_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField0.TextChanged
-        If cboField0.Text <> pi Then Call ChangeMode("Edit")
+        If cboField0.Text <> oldField0 Then Call ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField1.TextChanged
-        If cboField1.Text <> pk Then Call ChangeMode("Edit")
+        If cboField1.Text <> oldField1 Then Call ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField2.TextChanged
-        If cboField2.Text <> pm Then Call ChangeMode("Edit")
+        If cboField2.Text <> oldField2 Then Call ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField3_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField3.TextChanged
-        If cboField3.Text <> po Then Call ChangeMode("Edit")
+        If cboField3.Text <> oldField3 Then Call ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField4_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField4.TextChanged
-        If cboField4.Text <> pq Then Call ChangeMode("Edit")
+        If cboField4.Text <> oldField4 Then Call ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField5_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField5.TextChanged
-        If cboField5.Text <> CA0A0 Then Call ChangeMode("Edit")
+        If cboField5.Text <> oldField5 Then Call ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField6_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField6.TextChanged
-        If cboField6.Text <> ps Then Call ChangeMode("Edit")
+        If cboField6.Text <> oldField6 Then Call ChangeMode("Edit")
 
 
     End Sub
 
     Private Sub cboField7_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField7.TextChanged
-        If cboField7.Text <> pu Then Call ChangeMode("Edit")
+        If cboField7.Text <> oldField7 Then Call ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField8_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboField8.TextChanged
-        If cboField8.Text <> pw Then Call ChangeMode("Edit")
+        If cboField8.Text <> oldField8 Then Call ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField9_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboField9.TextChanged
-        If cboField9.Text <> py Then ChangeMode("Edit")
+        If cboField9.Text <> oldField9 Then ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField10_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboField10.TextChanged
-        If cboField10.Text <> pz Then ChangeMode("Edit")
+        If cboField10.Text <> oldField10 Then ChangeMode("Edit")
 
     End Sub
 
     Private Sub cboField11_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboField11.TextChanged
-        If cboField11.Text <> B00AA Then ChangeMode("Edit")
+        If cboField11.Text <> oldField11 Then ChangeMode("Edit")
 
     End Sub
 

@@ -68,8 +68,8 @@ Partial Friend Class MainForm
 			' ** If editing existing record, then the key is unchanged **
 			tempKey = ExistingKey
 			' The key is derived from the title, so a new key is made only when the title text
-			' differs from the loaded title (ph).
-			If ph <> tempValues(0) Then tempKey = CreateKey(tempValues(0))
+			' differs from the loaded title (oldValue0).
+			If oldValue0 <> tempValues(0) Then tempKey = CreateKey(tempValues(0))
 			
 			' ** Data validation **
 			If txtValue0.Text = "" Then
@@ -80,7 +80,7 @@ Partial Friend Class MainForm
 			End If
 			
 			'** If Item value was changed, then delete the old record and save as new - this ensures uniqueness in database **
-			If tempValues(0) <> ph AndAlso (ptMode <> "Add" And tempValues(0) <> ph) Then
+			If tempValues(0) <> oldValue0 AndAlso (ptMode <> "Add" And tempValues(0) <> oldValue0) Then
 				' A changed title is saved as a delete followed by a fresh add. Switching ptMode
 				' to "Add" makes the save below take the add path and write a new category index
 				' entry.
@@ -141,7 +141,7 @@ Partial Friend Class MainForm
 			End If
 			
 			' ** Now refresh the list and make the saved record's row (found by its key) the cursor row **
-			If ptMode = "Add" Or ph <> tempValues(0) Then
+			If ptMode = "Add" Or oldValue0 <> tempValues(0) Then
 				
 				ShowRecords()
 				ShowFields(tempKey)

@@ -343,30 +343,30 @@ Partial Friend Class MainForm
 	Public Sub SaveOldVars()
 		
 		ExistingKey = txtKey.Text
-		ph = txtValue0.Text
-		pi = cboField0.Text
-		pj = txtValue1.Text
-		pk = cboField1.Text
-		pl = txtValue2.Text
-		pm = cboField2.Text
-		pn = txtValue3.Text
-		po = cboField3.Text
-		pp = txtValue4.Text
-		pq = cboField4.Text
-		BA0AA = txtValue5.Text
-		CA0A0 = cboField5.Text
-		pr = txtValue6.Text
-		ps = cboField6.Text
-		pt = txtValue7.Text
-		pu = cboField7.Text
-		pv = txtValue8.Text
-		pw = cboField8.Text
-		px = txtValue9.Text
-		py = cboField9.Text
-		pz = cboField10.Text
-		qa = txtValue10.Text
-		B00AA = cboField11.Text
-		C00A0 = txtValue11.Text
+		oldValue0 = txtValue0.Text
+		oldField0 = cboField0.Text
+		oldValue1 = txtValue1.Text
+		oldField1 = cboField1.Text
+		oldValue2 = txtValue2.Text
+		oldField2 = cboField2.Text
+		oldValue3 = txtValue3.Text
+		oldField3 = cboField3.Text
+		oldValue4 = txtValue4.Text
+		oldField4 = cboField4.Text
+		oldValue5 = txtValue5.Text
+		oldField5 = cboField5.Text
+		oldValue6 = txtValue6.Text
+		oldField6 = cboField6.Text
+		oldValue7 = txtValue7.Text
+		oldField7 = cboField7.Text
+		oldValue8 = txtValue8.Text
+		oldField8 = cboField8.Text
+		oldValue9 = txtValue9.Text
+		oldField9 = cboField9.Text
+		oldField10 = cboField10.Text
+		oldValue10 = txtValue10.Text
+		oldField11 = cboField11.Text
+		oldValue11 = txtValue11.Text
 		CatString = cboCat.Text
 		
 	End Sub
