@@ -11,36 +11,36 @@ Friend Class frmSetPassword
 
             'Saves the new Password
 
-            Dim key As Integer, KeyType As Short, key11, key12, key13, key14, key15 As String
-            Dim key0, key1, key2, key3, key4, key5, key20, key21, key22, key23, key24, key25, key26, key27, key28, key29, key30, key31, key32, key33, key34 As String
+            Dim recId As Integer, recStatus As Short, recKey, title, category, value9, label10 As String
+            Dim label3, value3, label4, value4, label5, value5, label6, value6, label7, value7, label0, label1, value1, label2, value2, value8, label8, label9, value10, label11, value11 As String
 
-            key0 = ""
-            key1 = ""
-            key2 = ""
-            key3 = ""
-            key4 = ""
-            key5 = ""
-            key11 = ""
-            key12 = ""
-            key13 = ""
-            key14 = ""
-            key15 = ""
+            label3 = ""
+            value3 = ""
+            label4 = ""
+            value4 = ""
+            label5 = ""
+            value5 = ""
+            recKey = ""
+            title = ""
+            category = ""
+            value9 = ""
+            label10 = ""
 
-            key20 = ""
-            key21 = ""
-            key22 = ""
-            key23 = ""
-            key24 = ""
-            key25 = ""
-            key26 = ""
-            key27 = ""
-            key28 = ""
-            key29 = ""
-            key30 = ""
-            key31 = ""
-            key32 = ""
-            key33 = ""
-            key34 = ""
+            label6 = ""
+            value6 = ""
+            label7 = ""
+            value7 = ""
+            label0 = ""
+            label1 = ""
+            value1 = ""
+            label2 = ""
+            value2 = ""
+            value8 = ""
+            label8 = ""
+            label9 = ""
+            value10 = ""
+            label11 = ""
+            value11 = ""
 
             If txtNewPW1.Text <> txtNewPW0.Text Then
                 result = MsgBox("New Password and Confirm New do not match. Please try again.", MsgBoxStyle.OkOnly, "Password Mismatch")
@@ -66,61 +66,60 @@ Friend Class frmSetPassword
             If rs.HasRows Then
                 Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
                 Do While rs.Read
-                    key = rs.GetInt32(0)
-                    KeyType = rs.GetInt16(1)
+                    recId = rs.GetInt32(0)
+                    recStatus = rs.GetInt16(1)
 
-                    key11 = rs.GetString(2)
-                    key12 = rs.GetString(3)
-                    key13 = rs.GetString(4)
+                    recKey = rs.GetString(2)
+                    title = rs.GetString(3)
+                    category = rs.GetString(4)
 
                     build_array_overlay(txtCurrPW.Text)
-                    key24 = decode(rs.GetString(5))
-                    key25 = decode(rs.GetString(6))
-                    key26 = decode(rs.GetString(7))
-                    key27 = decode(rs.GetString(8))
-                    key28 = decode(rs.GetString(9))
+                    label0 = decode(rs.GetString(5))
+                    label1 = decode(rs.GetString(6))
+                    value1 = decode(rs.GetString(7))
+                    label2 = decode(rs.GetString(8))
+                    value2 = decode(rs.GetString(9))
 
 
-                    key0 = decode(rs.GetString(10))
+                    label3 = decode(rs.GetString(10))
 
-                    key1 = decode(rs.GetString(11))
-                    key2 = decode(rs.GetString(12))
-                    key3 = decode(rs.GetString(13))
-                    key4 = decode(rs.GetString(14))
-                    key5 = decode(rs.GetString(15))
+                    value3 = decode(rs.GetString(11))
+                    label4 = decode(rs.GetString(12))
+                    value4 = decode(rs.GetString(13))
+                    label5 = decode(rs.GetString(14))
+                    value5 = decode(rs.GetString(15))
 
                     'userdefined fields
-                    key20 = decode(rs.GetString(16))
-                    key21 = decode(rs.GetString(17))
-                    key22 = decode(rs.GetString(18))
-                    key23 = decode(rs.GetString(19))
-                    key30 = decode(rs.GetString(20))
+                    label6 = decode(rs.GetString(16))
+                    value6 = decode(rs.GetString(17))
+                    label7 = decode(rs.GetString(18))
+                    value7 = decode(rs.GetString(19))
+                    label8 = decode(rs.GetString(20))
 
-                    'userdefined fields - date fields
-                    key29 = decode(rs.GetString(21))
-                    key31 = decode(rs.GetString(22))
+                    value8 = decode(rs.GetString(21))
+                    label9 = decode(rs.GetString(22))
 
-                    key14 = decode(rs.GetString(23))
+                    value9 = decode(rs.GetString(23))
                     ' The last four columns may be null, as ShowFields allows; a null one reads as
                     ' empty instead of stopping the loop with the password already switched.
-                    key15 = decode(rs.GetValue(24).ToString)
-                    key32 = decode(rs.GetValue(25).ToString)
-                    key33 = decode(rs.GetValue(26).ToString)
-                    key34 = decode(rs.GetValue(27).ToString)
+                    label10 = decode(rs.GetValue(24).ToString)
+                    value10 = decode(rs.GetValue(25).ToString)
+                    label11 = decode(rs.GetValue(26).ToString)
+                    value11 = decode(rs.GetValue(27).ToString)
 
-                    If KeyType = 0 Then KeyType = 4
+                    If recStatus = 0 Then recStatus = 4
 
                     build_array_overlay(currPW)
 
                     'build SQL statement
 
-                    save_record("update", key, KeyType, _
-                        key11, key12, key13, key24, _
-                        key25, key26, key27, key28, _
-                        key0, key1, key2, key3, key4, _
-                        key5, key20, key21, key22, _
-                        key23, key30, key29, key31, _
-                        key14, key15, key32, key33, key34)
+                    save_record("update", recId, recStatus, _
+                        recKey, title, category, label0, _
+                        label1, value1, label2, value2, _
+                        label3, value3, label4, value4, label5, _
+                        value5, label6, value6, label7, _
+                        value7, label8, value8, label9, _
+                        value9, label10, value10, label11, value11)
 
                 Loop
             End If
