@@ -54,73 +54,8 @@ Partial Class MainForm
 	Public WithEvents mnuExport As System.Windows.Forms.ToolStripMenuItem
 	Public WithEvents mnuSep10 As System.Windows.Forms.ToolStripSeparator
 	Public WithEvents mnuBackup As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem1 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuSeparator1 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents mnuItem2 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuSeparator2 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents mnuItem3 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem4 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem5 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem6 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem7 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuSeparator3 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents mnuItem8 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem9 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuSeparator4 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents mnuItem10 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuSeparator5 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents mnuItem11 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem12 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem13 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuSeparator6 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents mnuItem14 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem15 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem16 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem17 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem18 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem19 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem20 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuSeparator7 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents mnuItem21 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem22 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuItem23 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
 	Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
-	Friend WithEvents tbButton1 As System.Windows.Forms.ToolStripButton
-	Friend WithEvents tbButton2 As System.Windows.Forms.ToolStripButton
-	Friend WithEvents tbSeparator1 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents tbButton3 As System.Windows.Forms.ToolStripButton
-	Friend WithEvents tbButton4 As System.Windows.Forms.ToolStripButton
-	Friend WithEvents tbButton5 As System.Windows.Forms.ToolStripButton
-	Friend WithEvents tbSeparator2 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents tbButton6 As System.Windows.Forms.ToolStripButton
-	Friend WithEvents tbButton7 As System.Windows.Forms.ToolStripButton
-	Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
-	Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
-	Friend WithEvents StatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
-	Friend WithEvents StatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
-	Friend WithEvents C1FlexGrid1 As C1.Win.C1FlexGrid.C1FlexGrid
-	Friend WithEvents Button1 As System.Windows.Forms.Button
-	Friend WithEvents Button2 As System.Windows.Forms.Button
-	Friend WithEvents Button3 As System.Windows.Forms.Button
-	Friend WithEvents Button4 As System.Windows.Forms.Button
-	Friend WithEvents Button5 As System.Windows.Forms.Button
-	Friend WithEvents Button6 As System.Windows.Forms.Button
-	Friend WithEvents Button7 As System.Windows.Forms.Button
-	Friend WithEvents Button8 As System.Windows.Forms.Button
-	Friend WithEvents Button9 As System.Windows.Forms.Button
-	Friend WithEvents Button10 As System.Windows.Forms.Button
 	Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
-	Friend WithEvents IdleTimer1 As ZylIdleTimer.IdleTimer
-	Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
-	Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
-	Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
-	Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
-	Friend WithEvents Button11 As System.Windows.Forms.Button
-	Friend WithEvents Button12 As System.Windows.Forms.Button
-	Friend WithEvents mnuItem24 As System.Windows.Forms.ToolStripMenuItem
-	Friend WithEvents mnuSeparator8 As System.Windows.Forms.ToolStripSeparator
-	Friend WithEvents mnuItem25 As System.Windows.Forms.ToolStripMenuItem
 #End Region
 
 	Private ptMode As String
