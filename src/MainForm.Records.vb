@@ -413,35 +413,9 @@ Partial Friend Class MainForm
                 clearFields()
                 SaveOldVars()
             Else
-                ' For a copy the current fields are kept and only the title is marked. Blanking
-                ' the snapshot below makes filled fields differ from it; with CatString empty,
-                ' any non-empty category counts as a change in cboCat_TextChanged.
+                ' For a copy the current fields are kept and only the title is marked. With
+                ' CatString empty, any non-empty category counts as a change in cboCat_TextChanged.
                 txtValue0.Text = txtValue0.Text & " - Copy"
-                makePass = ""
-                makeKeyword1 = ""
-                makeKeyword2 = ""
-                makeKeyword3 = ""
-                makeKeyword4 = ""
-                makeKeyword5 = ""
-                makeKeyword6 = ""
-                makeKeyword7 = ""
-                makeKeyword8 = ""
-                makeKeyword9 = ""
-                makeKeyword10 = ""
-                makeKeyword11 = ""
-                makeKeyword12 = ""
-                makeNote1 = ""
-                makeNote2 = ""
-                makeNote3 = ""
-                makeNote4 = ""
-                makeNote5 = ""
-                makeNote6 = ""
-                makeNote7 = ""
-                makeNote8 = ""
-                makeNote9 = ""
-                makeNote10 = ""
-                makeNote11 = ""
-                makeNote12 = ""
                 CatString = ""
             End If
             makeDupe = False

@@ -76,32 +76,6 @@ Partial Class MainForm
 	Private sr_fld9 As String
 	Private sr_fld10 As String
 	Private sr_fld11 As String
-	Private makePass As String
-	Private makeKeyword1 As String
-	Private makeKeyword2 As String
-	Private makeKeyword3 As String
-	Private makeKeyword4 As String
-	Private makeKeyword5 As String
-	Private makeKeyword6 As String
-	Private makeKeyword7 As String
-	Private makeKeyword8 As String
-	Private makeKeyword9 As String
-	Private makeKeyword10 As String
-	Private makeKeyword11 As String
-	Private makeKeyword12 As String
-	Private makeNote1 As String
-	Private makeNote2 As String
-	Private makeNote3 As String
-	Private makeNote4 As String
-	Private makeNote5 As String
-	Private makeNote6 As String
-	Private makeNote7 As String
-	Private makeNote8 As String
-	Private makeNote9 As String
-	Private makeNote10 As String
-	Private makeNote11 As String
-	Private makeNote12 As String
-	Private strText43 As String
 	Private HotSync As Boolean
 
 	Private Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.LPStr)> ByVal lpClassName As String, ByVal lpWindowName As String) As Integer
