@@ -300,9 +300,8 @@ Partial Friend Class MainForm
 				cancelClose = "You have made changes that have not been saved." & CR & CR
 				cancelClose = cancelClose & "Do you want to go back and save changes?"
 				result = MsgBox(cancelClose, MsgBoxStyle.OKOnly Or MsgBoxStyle.YesNo, "Changes Not Saved")
-				' Result 6 is the Yes button. OKOnly is zero, so only YesNo takes effect in
-				' the style.
-				If result = 6 Then e.Cancel = True
+				' OKOnly is zero, so only YesNo takes effect in the style.
+				If result = MsgBoxResult.Yes Then e.Cancel = True
 			End If
 		End If
 	End Sub
@@ -608,11 +607,11 @@ Partial Friend Class MainForm
 	End Sub
 	
 	''' <summary>
-	''' Enter (13) moves focus and returns 0. Callers treat 0 as handled, so the key press does not
+	''' Enter moves focus and returns 0. Callers treat 0 as handled, so the key press does not
 	''' reach the text box.
 	''' </summary>
 	Private Function HandleEnterKey(ByVal KeyAscii As Integer, ByVal NextControl As Control) As Integer
-		If KeyAscii = 13 Then
+		If KeyAscii = Keys.Enter Then
 			KeyAscii = 0
 			NextControl.Focus()
 		End If

@@ -226,13 +226,13 @@ Partial Friend Class MainForm
             Dim s As OleDb.OleDbCommand
             Dim rs As OleDb.OleDbDataReader
             If cboHold = True Or Not frmReady Then Exit Sub
-            If Len(cboCat.Text) > 25 Then
+            If Len(cboCat.Text) > maxCatLength Then
                 Beep()
                 ' Assigning Text raises TextChanged again; that nested call sees 25 characters,
                 ' skips this block and does the lookup, then this call carries on. Example: 30
                 ' typed characters keep the first 25, with the caret at the end.
-                cboCat.Text = cboCat.Text.Substring(0, 25)
-                cboCat.SelectionStart = 25
+                cboCat.Text = cboCat.Text.Substring(0, maxCatLength)
+                cboCat.SelectionStart = maxCatLength
             End If
             ' Any difference from the CatString snapshot counts as an edit.
             If CatString <> cboCat.Text And frmReady = True Then ChangeMode("Edit")
@@ -400,8 +400,8 @@ Partial Friend Class MainForm
             i = cboCat.SelectedIndex
             If InstallType = "Palm" Then
                 ' Blocks the add once the table holds 16000 or more records.
-                If count_records("InfoSafeMain") > 15999 Then
-                    result = MsgBox("You may not have more than " & Str(15999) & " recipes.  This is a synchronization limit.", MsgBoxStyle.OKOnly, "Database Limit")
+                If count_records("InfoSafeMain") > dbLimit Then
+                    result = MsgBox("You may not have more than " & Str(dbLimit) & " recipes.  This is a synchronization limit.", MsgBoxStyle.OKOnly, "Database Limit")
                     frmReady = True
                     Exit Sub
                 End If

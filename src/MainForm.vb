@@ -136,7 +136,7 @@ Partial Friend Class MainForm
 				End If
 				' This is set on every pass, before each modal prompt.
 				frmPassword.Tag = "locked"
-				Call VB6.ShowForm(frmPassword, 1, Nothing)
+				Call VB6.ShowForm(frmPassword, VB6.FormShowConstants.Modal, Nothing)
 				ct += 1
 			End While
 			' The idle timer starts again only after the old password has been typed back in.
@@ -196,7 +196,7 @@ Partial Friend Class MainForm
 					ElseIf did >= delatt Then
 						subDelay(delsec)
 					End If
-					Call VB6.ShowForm(frmPassword, 1, Me)
+					Call VB6.ShowForm(frmPassword, VB6.FormShowConstants.Modal, Me)
 					' The overlay is rebuilt from the newly entered password before decoding
 					' again, so each check uses the latest entry.
 					build_array_overlay(currPW)

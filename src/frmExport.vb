@@ -111,8 +111,7 @@ Friend Class frmExport
 
             If My.Computer.FileSystem.FileExists(lblFilename.Text) Then
                 response = MsgBox("The filename already exists.  Would you like to overwrite the current file?", MsgBoxStyle.YesNo, "File Exists")
-                ' 7 is the No result of a Yes/No message box.
-                If response = 7 Then Return 'did not overwrite, exit
+                If response = MsgBoxResult.No Then Return 'did not overwrite, exit
             End If
 
             FNum = FreeFile()

@@ -240,8 +240,8 @@ Friend Class frmImport
                 ' before that loop. In old-version mode it is checked before each line.
                 If InstallType = "Palm" Then
                     'stop user from being able to import too many records
-                    If count_records("InfoSafeMain") > 15999 Then
-                        result = CInt(MsgBox("You may not have more than " & Str(CShort(15999)) & " records.  This is a synchronization limit.", MsgBoxStyle.OkOnly, "Database Limit"))
+                    If count_records("InfoSafeMain") > dbLimit Then
+                        result = CInt(MsgBox("You may not have more than " & Str(dbLimit) & " records.  This is a synchronization limit.", MsgBoxStyle.OkOnly, "Database Limit"))
                         FileClose(CInt(filen))
                         Exit Sub
                     End If
@@ -364,7 +364,7 @@ Friend Class frmImport
                                 Else
                                     oleReader.Close()
                                     'if there is no category, create it?
-                                    If count_records("InfoSafeCat") < 50 Then
+                                    If count_records("InfoSafeCat") < maxMasterCat Then
                                         ' This is offered only while the master list has fewer
                                         ' than 50 categories. Otherwise the record keeps the
                                         ' category name without adding it. The MsgBox result is
@@ -394,12 +394,12 @@ Friend Class frmImport
                                         If chkFieldnames.CheckState = CheckState.Checked Then
                                             If ty = 0 Then
                                                 add_array(ty + 2) = field_names(tx)
-                                                If add_array(ty + 2).Length > 15 Then
+                                                If add_array(ty + 2).Length > maxFieldLength Then
                                                     add_array(ty + 2) = add_array(ty + 2).Substring(0, 14)
                                                 End If
                                             ElseIf ty > 3 And ty Mod 2 = 0 Then
                                                 add_array(ty - 1) = field_names(tx)
-                                                If add_array(ty - 1).Length > 15 Then
+                                                If add_array(ty - 1).Length > maxFieldLength Then
                                                     add_array(ty - 1) = add_array(ty - 1).Substring(0, 14)
                                                 End If
                                             End If

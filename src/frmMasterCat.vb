@@ -146,13 +146,13 @@ Friend Class frmMasterCat
 					Case "cat"
 						' Rows.Count includes the header row, so Rows.Count - 1 is the number of
 						' listed entries.
-						If gridMaster.Rows.Count - 1 >= 50 Then
-							result = MsgBox("The maximum number of Categories is " & Format(50, "0") & ".", MsgBoxStyle.OkOnly, "Maximum Categories")
+						If gridMaster.Rows.Count - 1 >= maxMasterCat Then
+							result = MsgBox("The maximum number of Categories is " & Format(maxMasterCat, "0") & ".", MsgBoxStyle.OkOnly, "Maximum Categories")
 							Exit Sub
 						End If
 					Case "field"
-						If gridMaster.Rows.Count - 1 >= 100 Then
-							result = MsgBox("The maximum number of Fields is " & Format(100, "0") & ".", MsgBoxStyle.OkOnly, "Maximum Fields")
+						If gridMaster.Rows.Count - 1 >= maxMasterField Then
+							result = MsgBox("The maximum number of Fields is " & Format(maxMasterField, "0") & ".", MsgBoxStyle.OkOnly, "Maximum Fields")
 							Exit Sub
 						End If
 				End Select
@@ -317,7 +317,7 @@ Friend Class frmMasterCat
         Try
             Select Case activeDB
                 Case "cat"
-                    txtCat.MaxLength = 25
+                    txtCat.MaxLength = maxCatLength
                     lblNew.Text = "New Category:"
                     btnCopyCat.Visible = True
                     ' Category mode fills every field combo box with the names from the field
@@ -369,7 +369,7 @@ Friend Class frmMasterCat
                     cboField12.Visible = True
                 ' Any activeDB other than "cat" is treated as the field list.
                 Case Else
-                    txtCat.MaxLength = 15
+                    txtCat.MaxLength = maxFieldLength
                     lblNew.Text = "Field Name:"
                     btnCopyCat.Visible = False
                     Me.Text = "Edit Field Master List"
@@ -429,7 +429,7 @@ Friend Class frmMasterCat
     Private Sub txtCat_KeyPress(ByVal eventSender As Object, ByVal eventArgs As KeyPressEventArgs) Handles txtCat.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
         '
-        If KeyAscii = 13 Then
+        If KeyAscii = Keys.Enter Then
             ' Enter moves on to the field boxes for a category, but saves at once for a field
             ' name. Handled stops the key from reaching the text box.
             If activeDB = "cat" Then
