@@ -651,8 +651,7 @@ Partial Friend Class MainForm
 
     Private Sub txtValue0_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue0.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue1
-        KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
+        KeyAscii = HandleEnterKey(KeyAscii, txtValue1)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
             Exit Sub
@@ -660,8 +659,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue1_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue1.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue2
-        KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
+        KeyAscii = HandleEnterKey(KeyAscii, txtValue2)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
             Exit Sub
@@ -669,8 +667,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue2_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue2.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue3
-        KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
+        KeyAscii = HandleEnterKey(KeyAscii, txtValue3)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
             Exit Sub
@@ -678,8 +675,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue3_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue3.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue4
-        KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
+        KeyAscii = HandleEnterKey(KeyAscii, txtValue4)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
             Exit Sub
@@ -687,8 +683,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue4_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue4.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue5
-        KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
+        KeyAscii = HandleEnterKey(KeyAscii, txtValue5)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
             Exit Sub
@@ -696,8 +691,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue5_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue5.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue6
-        KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
+        KeyAscii = HandleEnterKey(KeyAscii, txtValue6)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
             Exit Sub
@@ -705,8 +699,7 @@ Partial Friend Class MainForm
     End Sub
     Private Sub txtValue6_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles txtValue6.KeyPress
         Dim KeyAscii As Integer = Asc(eventArgs.KeyChar)
-        Dim wNextControl As Control = txtValue7
-        KeyAscii = HandleEnterKey(KeyAscii, wNextControl)
+        KeyAscii = HandleEnterKey(KeyAscii, txtValue7)
         If KeyAscii = 0 Then
             eventArgs.Handled = True
             Exit Sub

@@ -45,7 +45,7 @@ Module Module1
     Public lockmin As Integer
 
     Public Function encode(ByRef source As String) As String
-        Dim tempValue, newValue As String
+        Dim tempValue As String
         Dim i, OvIdx, ascii, theValue As Integer
         OvIdx = 0 ' start at first overlay idx
         Dim XorIdx As Integer = 0 ' start at first xor idx
@@ -88,8 +88,7 @@ Module Module1
                 tempValue = tempValue + Chr(theValue)
             End If
         Next i
-        newValue = tempValue
-        Return newValue
+        Return tempValue
     End Function
     Public Function decode(ByRef source As String) As String
         On Error Resume Next
@@ -480,9 +479,7 @@ Module Module1
         DBFields(41, 2) = "220"
     End Sub
     Public Function CreateKey(ByRef title As String) As String
-        Dim tempKey As String
-        tempKey = LCase(Replace(Replace(title, "*", "", 1, -1, CompareMethod.Text), "'", "", 1, -1, CompareMethod.Text))
-        Return tempKey
+        Return LCase(Replace(Replace(title, "*", "", 1, -1, CompareMethod.Text), "'", "", 1, -1, CompareMethod.Text))
     End Function
 
 End Module

@@ -127,7 +127,7 @@ Public Class PrintPreview
         ' now get the lbl names
         Dim numfields As Integer
         For j = 0 To numCols - 1
-            numfields = Val(CType(DBFields(0, 0), String))
+            numfields = Val(DBFields(0, 0))
             For i = 0 To numfields
                 If c2(0, j) = DBFields(i, 0) Then
                     c2(1, j) = DBFields(i, 1)
@@ -153,18 +153,15 @@ Public Class PrintPreview
         Dim s2 As String = ""
 
         If dr.Item(lbl) IsNot DBNull.Value And dr.Item(vl) IsNot DBNull.Value Then
-            Dim temp As String
             If vl > 4 Then
-                temp = dr.GetString(vl)
-                s = decode(temp)
+                s = decode(dr.GetString(vl))
             Else
                 s = dr.GetString(vl)
             End If
             '
             If s.Length > 0 Then
                 If lbl > 4 Then
-                    temp = dr.GetString(lbl)
-                    s1 = decode(temp)
+                    s1 = decode(dr.GetString(lbl))
                 Else
                     s1 = dr.GetString(lbl)
                 End If
@@ -181,7 +178,6 @@ Public Class PrintPreview
         Try
 
             Dim i As Integer
-            Dim c As String = ""
 
             Dim rt As New C1.C1Preview.RenderTable
 

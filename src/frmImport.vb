@@ -198,17 +198,17 @@ Friend Class frmImport
             Dim upTo As String = ""
             'check for any errors
             If lblFilename.Text = "No file selected" Then
-                result = CInt(MsgBox("Please select a file.", MsgBoxStyle.OkOnly, "No File Selected"))
+                result = MsgBox("Please select a file.", MsgBoxStyle.OkOnly, "No File Selected")
                 Exit Sub
             End If
             If My.Computer.FileSystem.FileExists(lblFilename.Text) = False Then
-                result = CInt(MsgBox("File not found:" & ControlChars.CrLf & ControlChars.CrLf & lblFilename.Text, MsgBoxStyle.OkOnly, "File Not Found"))
+                result = MsgBox("File not found:" & ControlChars.CrLf & ControlChars.CrLf & lblFilename.Text, MsgBoxStyle.OkOnly, "File Not Found")
                 Exit Sub
             End If
 
             If optFormatCSV.Checked = True Then
                 If lstFieldsSelected.Items.Count < 1 Then
-                    result = CInt(MsgBox("No field order specified." & ControlChars.CrLf & ControlChars.CrLf & "Please select the correct fields to import.", MsgBoxStyle.OkOnly, "No Fields Specified"))
+                    result = MsgBox("No field order specified." & ControlChars.CrLf & ControlChars.CrLf & "Please select the correct fields to import.", MsgBoxStyle.OkOnly, "No Fields Specified")
                     Exit Sub
                 End If
             End If
@@ -241,8 +241,8 @@ Friend Class frmImport
                 If InstallType = "Palm" Then
                     'stop user from being able to import too many records
                     If count_records("InfoSafeMain") > dbLimit Then
-                        result = CInt(MsgBox("You may not have more than " & Str(dbLimit) & " records.  This is a synchronization limit.", MsgBoxStyle.OkOnly, "Database Limit"))
-                        FileClose(CInt(filen))
+                        result = MsgBox("You may not have more than " & Str(dbLimit) & " records.  This is a synchronization limit.", MsgBoxStyle.OkOnly, "Database Limit")
+                        FileClose(filen)
                         Exit Sub
                     End If
                 End If
@@ -264,7 +264,7 @@ Friend Class frmImport
                     Next tx
                     If t1 = 0 Then
                         MsgBox("The 'Field 1 Data' field is the Title field and must be one of the fields imported.  Please check the fields to be imported and try again.", MsgBoxStyle.OkOnly Or MsgBoxStyle.Exclamation, "Required Field")
-                        FileClose(CInt(filen))
+                        FileClose(filen)
                         Exit Sub
                     End If
                     Dim imp_ord As String
@@ -292,7 +292,6 @@ Friend Class frmImport
                     result = WriteINI("Main", "ImportFields3", imp_ord3, INIfile)
                     result = WriteINI("Main", "ImportHeaderRow", CStr(chkHeader.CheckState), INIfile)
                     result = WriteINI("Main", "ImportFieldnames", CStr(chkFieldnames.CheckState), INIfile)
-                    Dim imp_start As String = CStr(0)
                     If optDLtab.Checked = True Then
                         result = WriteINI("Main", "ImportDelim", "tab", INIfile)
                     Else
@@ -311,7 +310,7 @@ Friend Class frmImport
                     ' as a record.
                     If chkHeader.CheckState = CheckState.Checked Or chkFieldnames.CheckState = CheckState.Checked Then
                         ReDim field_names(tt)
-                        ty = CInt(dCSV(filen, field_names, tt, ed))
+                        dCSV(filen, field_names, tt, ed)
                     End If
                     Do While Not EOF(filen)
                         If dCSV(filen, import_line, tt, ed) Then
@@ -367,10 +366,8 @@ Friend Class frmImport
                                     If count_records("InfoSafeCat") < maxMasterCat Then
                                         ' This is offered only while the master list has fewer
                                         ' than 50 categories. Otherwise the record keeps the
-                                        ' category name without adding it. The MsgBox result is
-                                        ' cast to Integer and reuses tx.
-                                        tx = CInt(MsgBox("The category '" & add_array(1) & "' is not in the Master List of categories." & CR & "Would you like to add this category to the Master List?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Add Category to Master List?"))
-                                        If tx = CInt(MsgBoxResult.Yes) Then
+                                        ' category name without adding it.
+                                        If MsgBox("The category '" & add_array(1) & "' is not in the Master List of categories." & CR & "Would you like to add this category to the Master List?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo, "Add Category to Master List?") = MsgBoxResult.Yes Then
                                             save_master_cat("add", 8, CreateKey(add_array(1)), add_array(1), "Title", "Other", "Other", "Other", "Other", "Other", "Other", "Other", "Other", "Other", "Other", "Other")
                                         End If
                                     End If
@@ -454,7 +451,7 @@ Friend Class frmImport
                                 ' is saved.
                                 If num_imported < 1 Then
                                     If MsgBox("Is the following data correct?" & ControlChars.CrLf & ControlChars.CrLf & "Category: " & add_array(1) & ControlChars.CrLf & add_array(2) & " " & add_array(0) & ControlChars.CrLf & add_array(3) & " " & add_array(4) & ControlChars.CrLf & add_array(5) & " " & add_array(6) & ControlChars.CrLf & add_array(7) & " " & add_array(8) & ControlChars.CrLf & "Etc..." & ControlChars.CrLf & ControlChars.CrLf & "If so, then the password entered for the old file" & ControlChars.CrLf & "is correct, and the import will work.", MsgBoxStyle.YesNo, "Verify Data to Import") = MsgBoxResult.No Then
-                                        FileClose(CInt(filen))
+                                        FileClose(filen)
                                         lblCount.Text = "Importing Records: (cancelled)"
                                         Exit Sub
                                     End If
@@ -466,7 +463,7 @@ Friend Class frmImport
                 End If
             End While
             lblCount.Text = "Importing Records: " & Str(num_imported) & " (DONE)"
-            FileClose(CInt(filen))
+            FileClose(filen)
             If optFormatOldVersion.Checked Then
                 'dBase data imported, check for import of CatA & Fields:
                 '4.x and older import categories from CatA
@@ -485,7 +482,7 @@ Friend Class frmImport
             End If
         Catch ex As Exception
             ShowError(ex, "cmdImport_Click")
-            FileClose(CInt(filen))
+            FileClose(filen)
         Finally
             ' Every exit from the Try runs this block, including the early Exit Sub after a
             ' validation message, so the password overlay is always reset.
@@ -704,9 +701,9 @@ Friend Class frmImport
 
             ConfigKeyOld = CStr(0)
             If My.Computer.FileSystem.FileExists(fn) Then
-                result = CInt(MsgBox("Old " & filetype & " were found, do you want to import them?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Import " & filetype))
+                result = MsgBox("Old " & filetype & " were found, do you want to import them?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Import " & filetype)
 
-                If result = CInt(MsgBoxResult.Yes) Then
+                If result = MsgBoxResult.Yes Then
                     cdb = New IO.StreamReader(fn, System.Text.Encoding.GetEncoding(1252))
                     num_imported = 0
                     lblCount.Visible = True
@@ -788,12 +785,12 @@ Friend Class frmImport
                 FileOpen(t1, lblFilename.Text, OpenMode.Input)
                 ' LineInput throws on an empty file. The Catch below closes the file and reports
                 ' it, and the label keeps the new file name.
-                lblSample.Text = LineInput(CInt(t1))
+                lblSample.Text = LineInput(t1)
 
-                FileClose(CInt(t1))
+                FileClose(t1)
             End If
         Catch ex As Exception
-            FileClose(CInt(t1))
+            FileClose(t1)
             ShowError(ex, "cmdFileName_Click")
         End Try
     End Sub
