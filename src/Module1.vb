@@ -135,13 +135,13 @@ Module Module1
     End Function
     Public Sub build_array_overlay(ByVal usePW As String)
         Dim i As Integer
-        For i = 0 To maxFieldLength ' build a base overlay array of 16 items
+        For i = 0 To UBound(array_overlay) ' build a base overlay array of 16 items
             array_overlay(i) = Asc(Mid(EDoverlay, i + 1, 1))
         Next
         ' overwrite the array values with values from the pw, fill in 16 items if necessary with the base overlay
         For i = 0 To Len(usePW) - 1
             array_overlay(i) = Asc(Mid(usePW, i + 1, 1))
-            If i = maxFieldLength Then Exit For
+            If i = UBound(array_overlay) Then Exit For
         Next
     End Sub
     Private Sub AddTextParameters(ByVal command As OleDbCommand, ByVal ParamArray values() As String)
