@@ -359,8 +359,8 @@ Module CommonMod
         Dim regKey As Microsoft.Win32.RegistryKey
         Dim reg_found As Boolean
         Dim install_date As String = ""
-        Dim d2 As String = ""
-        Dim d3, d4 As String
+        Dim lm_install_date As String = ""
+        Dim lm_install_type As String
         Try
             reg_found = False
 
@@ -413,43 +413,42 @@ Module CommonMod
             Else
                 regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\QuareNo\InfoSafe")
                 If regKey IsNot Nothing Then
-                    d2 = regKey.GetValue("install_date", "")
-                    d3 = InstallType
-                    d4 = CStr(regKey.GetValue("install_type", ""))
-                    If d3 <> d4 And install_date <> d2 Then
-                        Dim num1 As String
-                        Dim num2 As String
-                        num1 = "Windows PC Only"
-                        num2 = "Windows PC Only"
+                    lm_install_date = regKey.GetValue("install_date", "")
+                    lm_install_type = CStr(regKey.GetValue("install_type", ""))
+                    If InstallType <> lm_install_type And install_date <> lm_install_date Then
+                        Dim from_install As String
+                        Dim to_install As String
+                        from_install = "Windows PC Only"
+                        to_install = "Windows PC Only"
                         If InstallType = "Palm" Then
-                            num1 = "Windows PC and Palm OS handheld"
+                            from_install = "Windows PC and Palm OS handheld"
                         ElseIf InstallType = "WM" Then
-                            num1 = "Windows PC and Windows Mobile handheld"
+                            from_install = "Windows PC and Windows Mobile handheld"
                         ElseIf InstallType = "BB" Then
-                            num1 = "Windows PC and Blackberry handheld"
+                            from_install = "Windows PC and Blackberry handheld"
                         End If
 
                         If CStr(regKey.GetValue("install_type", "")) = "Palm" Then
-                            num2 = "Windows PC and Palm OS handheld"
+                            to_install = "Windows PC and Palm OS handheld"
                         ElseIf CStr(regKey.GetValue("install_type", "")) = "WM" Then
-                            num2 = "Windows PC and Windows Mobile handheld"
+                            to_install = "Windows PC and Windows Mobile handheld"
                         ElseIf CStr(regKey.GetValue("install_type", "")) = "BB" Then
-                            num2 = "Windows PC and Blackberry handheld"
+                            to_install = "Windows PC and Blackberry handheld"
                         End If
 
-                        If MsgBox("IMPORTANT:" & vbNewLine & vbNewLine & "A more recent install or update for InfoSafe Plus has been done." & vbNewLine & vbNewLine & "Do you want to convert from a " & vbNewLine & vbNewLine & num1 & vbNewLine & vbNewLine & "install, to a " & vbNewLine & vbNewLine & num2 & vbNewLine & vbNewLine & "install?", MsgBoxStyle.YesNo, "InfoSafe Updated") = MsgBoxResult.Yes Then
+                        If MsgBox("IMPORTANT:" & vbNewLine & vbNewLine & "A more recent install or update for InfoSafe Plus has been done." & vbNewLine & vbNewLine & "Do you want to convert from a " & vbNewLine & vbNewLine & from_install & vbNewLine & vbNewLine & "install, to a " & vbNewLine & vbNewLine & to_install & vbNewLine & vbNewLine & "install?", MsgBoxStyle.YesNo, "InfoSafe Updated") = MsgBoxResult.Yes Then
                             reg_found = True
                         Else
                             regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\QuareNo\InfoSafe", True)
                             If regKey IsNot Nothing Then
-                                regKey.SetValue("install_date", d2)
+                                regKey.SetValue("install_date", lm_install_date)
                             End If
                         End If
 
                     Else
                         regKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\QuareNo\InfoSafe")
                         If regKey IsNot Nothing Then
-                            If d2 <> CStr(regKey.GetValue("install_date", "")) Then
+                            If lm_install_date <> CStr(regKey.GetValue("install_date", "")) Then
                                 If InstallType = "Palm" Or InstallType = "WM" Or InstallType = "BB" Then reg_found = True
                             End If
                         End If
@@ -461,14 +460,14 @@ Module CommonMod
                 regKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\QuareNo\InfoSafe")
                 If regKey IsNot Nothing Then
                     InstallType = regKey.GetValue("install_type", "Win")
-                    d2 = regKey.GetValue("install_date", "")
+                    lm_install_date = regKey.GetValue("install_date", "")
                 End If
 
                 ' Save install type for possible multi install types
                 setup_install_type(InstallType)
                 regKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\QuareNo\InfoSafe")
                 regKey.SetValue("install_type", InstallType)
-                regKey.SetValue("install_date", d2)
+                regKey.SetValue("install_date", lm_install_date)
             End If
 
 
