@@ -103,15 +103,16 @@ Partial Friend Class MainForm
 	Private Sub run_idle_pw_prompt()
 		
 		Try
-			Dim z As String
+			Dim oldPW As String
 			'save old password
-			z = currPW
+			oldPW = currPW
 			'set current password to empty string 
 			currPW = ""
-			' ct counts prompts already shown. With delatt = 3 and destatt = 5, prompts 1 to 3
-			' appear at once, prompts 4 and 5 wait delsec first, and a sixth pass wipes the data.
-			Dim ct As Integer = 0
-			While currPW <> z
+			' attempts counts prompts already shown. With delatt = 3 and destatt = 5, prompts 1
+			' to 3 appear at once, prompts 4 and 5 wait delsec first, and a sixth pass wipes the
+			' data.
+			Dim attempts As Integer = 0
+			While currPW <> oldPW
 				' This marker in currPW means the password screen was cancelled. The program
 				' closes, and Timer1 stays off.
 				If currPW = "*cancelpw*" Then
@@ -120,7 +121,7 @@ Partial Friend Class MainForm
 					Exit Sub
 				End If
 				
-				If ct >= destatt Then
+				If attempts >= destatt Then
 					' The connection is closed first so the database file is not held open when it
 					' is deleted.
 					con.Close()
@@ -131,13 +132,13 @@ Partial Friend Class MainForm
 					My.Computer.FileSystem.DeleteDirectory(dataPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
 					result = MsgBox("Too many failed attempts." & CR & CR & "The data and any backups have been destroyed.", MsgBoxStyle.OkOnly, "Data Destroyed")
 					End
-				ElseIf ct >= delatt Then
+				ElseIf attempts >= delatt Then
 					subDelay(delsec)
 				End If
 				' This is set on every pass, before each modal prompt.
 				frmPassword.Tag = "locked"
 				Call VB6.ShowForm(frmPassword, VB6.FormShowConstants.Modal, Nothing)
-				ct += 1
+				attempts += 1
 			End While
 			' The idle timer starts again only after the old password has been typed back in.
 			Timer1.Enabled = True
@@ -154,26 +155,26 @@ Partial Friend Class MainForm
 	Private Sub run_pw_prompt()
 		
 		Try
-			Dim y, z As String
-			Dim did As Integer
-			y = ""
-			z = ""
-			did = 0
+			Dim pwCheck, storedCheck As String
+			Dim attempts As Integer
+			pwCheck = ""
+			storedCheck = ""
+			attempts = 0
 			' currPW starts empty so the first decode runs with an overlay built from an empty
 			' password.
 			currPW = ""
 			pw_correct = 0
 			build_array_overlay(currPW)
-			z = get_pref("InfoSafePrefs", pw_fKey)
+			storedCheck = get_pref("InfoSafePrefs", pw_fKey)
 			' An empty stored value means no password is kept, so the program opens without
 			' asking.
-			If z <> "" Then
+			If storedCheck <> "" Then
 				pw_correct = 1
-				y = decode(z)
-				did = 0
-				' The loop ends only when decode(z) returns this fixed string. The stored value z
-				' never changes inside the loop.
-				While y <> "f8Xei94jWpb95nDzlJ(+Gwqx3UqsmGC38ZpfELl"
+				pwCheck = decode(storedCheck)
+				attempts = 0
+				' The loop ends only when decode(storedCheck) returns this fixed string;
+				' storedCheck never changes inside the loop.
+				While pwCheck <> "f8Xei94jWpb95nDzlJ(+Gwqx3UqsmGC38ZpfELl"
 					
 					' Cancelling at startup ends the program at once, while the idle prompt closes
 					' the form instead.
@@ -182,9 +183,9 @@ Partial Friend Class MainForm
 						End
 					End If
 					
-					' did follows the same limits as ct in the idle prompt: a delay from delatt
-					' failures on, and the wipe at destatt.
-					If did >= destatt Then
+					' attempts follows the same limits as in the idle prompt: a delay from
+					' delatt failures on, and the wipe at destatt.
+					If attempts >= destatt Then
 						con.Close()
 						If My.Computer.FileSystem.DirectoryExists(backupPath) = True Then
 							My.Computer.FileSystem.DeleteDirectory(backupPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
@@ -193,15 +194,15 @@ Partial Friend Class MainForm
 						My.Computer.FileSystem.DeleteDirectory(dataPath, FileIO.DeleteDirectoryOption.DeleteAllContents)
 						result = MsgBox("Too many failed attempts." & CR & CR & "The data and any backups have been destroyed.", MsgBoxStyle.OkOnly, "Data Destroyed")
 						End
-					ElseIf did >= delatt Then
+					ElseIf attempts >= delatt Then
 						subDelay(delsec)
 					End If
 					Call VB6.ShowForm(frmPassword, VB6.FormShowConstants.Modal, Me)
 					' The overlay is rebuilt from the newly entered password before decoding
 					' again, so each check uses the latest entry.
 					build_array_overlay(currPW)
-					y = decode(z)
-					did = did + 1
+					pwCheck = decode(storedCheck)
+					attempts = attempts + 1
 					
 				End While
 			End If
