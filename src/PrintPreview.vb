@@ -8,18 +8,18 @@ Public Class PrintPreview
 
     Private Sub PrintPreview_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim i As Integer
-        Dim fse As Single
+        Dim fontSize As Single
 
-        Dim ase As String
+        Dim fontSizeText As String
 
         Try
 
             C1PrintDocument1.Clear()
 
-            ase = ReadINI("Main", "print_fontsize", "10", INIfile)
-            fse = 10
-            If Val(ase) > 5 Then fse = CSng(ase)
-            C1PrintDocument1.Style.FontSize = fse
+            fontSizeText = ReadINI("Main", "print_fontsize", "10", INIfile)
+            fontSize = 10
+            If Val(fontSizeText) > 5 Then fontSize = CSng(fontSizeText)
+            C1PrintDocument1.Style.FontSize = fontSize
 
             C1PrintDocument1.PageLayouts.Default = New C1.C1Preview.PageLayout()
             'Create a page footer
@@ -117,11 +117,11 @@ Public Class PrintPreview
 
         numCols = frmPrintCols.lstFieldsSelected.Items.Count
 
-        Dim c2(1, 30) As String ' 30 fields max
+        Dim columns(1, 30) As String ' 30 fields max
 
         ' put the listbox data up into a 2D array for easy manipulation
         For i = 0 To numCols - 1
-            c2(0, i) = frmPrintCols.lstFieldsSelected.Items(i).ToString
+            columns(0, i) = frmPrintCols.lstFieldsSelected.Items(i).ToString
         Next
 
         ' now get the lbl names
@@ -129,8 +129,8 @@ Public Class PrintPreview
         For j = 0 To numCols - 1
             numfields = Val(DBFields(0, 0))
             For i = 0 To numfields
-                If c2(0, j) = DBFields(i, 0) Then
-                    c2(1, j) = DBFields(i, 1)
+                If columns(0, j) = DBFields(i, 0) Then
+                    columns(1, j) = DBFields(i, 1)
                     Exit For
                 End If
             Next
@@ -138,8 +138,8 @@ Public Class PrintPreview
 
         ' now put it all together
         For i = 0 To numCols - 1
-            s = dr.GetValue(dr.GetOrdinal(c2(1, i))).ToString() ' a null column prints empty
-            If c2(1, i) <> "Category" And c2(1, i) <> "Value0" Then s = decode(s)
+            s = dr.GetValue(dr.GetOrdinal(columns(1, i))).ToString() ' a null column prints empty
+            If columns(1, i) <> "Category" And columns(1, i) <> "Value0" Then s = decode(s)
             rt.Cells(ctr, i).Text = s
         Next
         If frmPrintCols.chkRowUL.Checked Then CType(rt.Rows(ctr), C1.C1Preview.TableVector).Style.GridLines.Bottom = New C1.C1Preview.LineDef("0.2mm", Color.Black)

@@ -195,7 +195,7 @@ Friend Class frmImport
 	Private Sub cmdImport_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdImport.Click
 		Dim filen As Int32
 		Try
-            Dim upTo As String = ""
+            Dim oldPassword As String = ""
             'check for any errors
             If lblFilename.Text = "No file selected" Then
                 result = MsgBox("Please select a file.", MsgBoxStyle.OkOnly, "No File Selected")
@@ -226,7 +226,7 @@ Friend Class frmImport
             ' afterwards.
             If optFormatOldVersion.Checked Then
                 'if data file has password
-                upTo = InputBox("Please enter the password (if any) for the data file being imported.", "Enter Original Password")
+                oldPassword = InputBox("Please enter the password (if any) for the data file being imported.", "Enter Original Password")
             End If
 
             filen = FreeFile()
@@ -434,7 +434,7 @@ Friend Class frmImport
                                 If add_array(0) Is Nothing Then add_array(0) = "-untitled-"
                                 'make sure Title is not a duplicate
                                 add_array(0) = CheckForDupe(add_array(0), "InfoSafeMain")
-                                build_array_overlay(upTo)
+                                build_array_overlay(oldPassword)
                                 For tx = 1 To 21
                                     'skip over numbers and quotes (found between two quotes and a comma)
                                     import_file = import_file.Substring(imp_start + 2, import_file.Length - imp_start - 2)
