@@ -54,8 +54,8 @@ Partial Friend Class MainForm
 		frmPasswordGen.ShowDialog()
 		frmPasswordGen.Dispose()
 		
-		' focused_idx is 111 only after OK with a generated password.
-		If Not box Is Nothing And focused_idx = 111 Then
+		' pwgen_result is 111 only after OK with a generated password.
+		If Not box Is Nothing And pwgen_result = 111 Then
 			'put generated password back into text box 11/2/08
 			box.Text = My.Computer.Clipboard.GetText()
 		End If

@@ -26,7 +26,7 @@ Module Module1
     Public array_xor(8) As Integer
     Public DBFields(42, 3) As String
     Public last_obj As Control = Nothing
-    Public focused_idx As Integer
+    Public pwgen_result As Integer
     Public currPW As String = ""
     Public pw_correct As Integer
     Public varRecords As Integer

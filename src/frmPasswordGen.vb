@@ -19,7 +19,7 @@ Friend Class frmPasswordGen
     End Function
 
     Private Sub cmdCancel_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdCancel.Click
-        FOCUSED_IDX = 999
+        pwgen_result = 999
         Me.Close()
     End Sub
 
@@ -90,7 +90,7 @@ Friend Class frmPasswordGen
 
             With cboLength
                 ' Set to 111 only when a password was generated; load and Cancel set 999.
-                If txtPWGen.Text <> "" Then FOCUSED_IDX = 111
+                If txtPWGen.Text <> "" Then pwgen_result = 111
                 save_pref("InfoSafePrefs", "pwgen_length", szOLDlength, .Text)
             End With
 
@@ -123,7 +123,7 @@ Friend Class frmPasswordGen
     Private Sub frmPasswordGen_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         Try
 
-            FOCUSED_IDX = 999
+            pwgen_result = 999
             My.Computer.Clipboard.Clear()
             cboLength.Text = get_pref("InfoSafePrefs", "pwgen_length")
             chkLower.CheckState = Val(get_pref("InfoSafePrefs", "pwgen_lower"))
