@@ -51,8 +51,8 @@ Friend Class frmExport
             ' "abcd","wxyz"  ++++ NO MASTER VALUES ++++
             fieldtext = ""
             For i = 0 To (NumFieldsToExport - 1)
-                ' tempFields(1, i) must have been filled by the header loop at 779. A label with
-                ' no match in DBFields gives GetOrdinal no valid column name.
+                ' tempFields(1, i) must have been filled by cmdExport_Click's header loop. A
+                ' label with no match in DBFields gives GetOrdinal no valid column name.
                 retstring = dr.GetValue(dr.GetOrdinal(tempFields(1, i))).ToString()
                 ' Category and Value0 are written as stored, and every other field goes through
                 ' decode.
@@ -447,8 +447,8 @@ Friend Class frmExport
 
             If tempINI <> "" Then
                 tmp = Split(tempINI, "~~", , CompareMethod.Binary)
-                ' ExportFields2 is appended after ExportFields, which restores the order saved at
-                ' 739 and 745.
+                ' ExportFields2 is appended after ExportFields, which restores the order that
+                ' cmdExport_Click saved in two halves.
                 For i = 0 To UBound(tmp) - 1
                     lstFieldsSelected.Items.Add((tmp(i)))
                 Next
