@@ -517,7 +517,6 @@ Module CommonMod
         End If
     End Sub
     Public Sub setup_install_type(ByVal install_type As String)
-        Dim tmpdb As String
         Dim sDSN As String
         Dim shortFile As String
         Dim sParameters As String
@@ -527,10 +526,10 @@ Module CommonMod
         Dim tmpch2 As MsgBoxResult
         Try
 
-            tmpdb = "InfoSafePlus"
+            sDSN = "InfoSafePlus"
             shortFile = dataPath & "InfoSafePlus.mdb"
             If install_type = "Palm" Then
-                MakeDSN(tmpdb, shortFile)
+                MakeDSN(sDSN, shortFile)
                 My.Computer.FileSystem.CopyFile(AppPath & "CondReg.exe", dataPath & "CondReg.exe", True)
                 My.Computer.FileSystem.CopyFile(AppPath & "CASLcn20.dll", dataPath & "CASLcn20.dll", True)
                 MsgBox("The Palm OS hotsync conduit is about to be setup." & vbNewLine & vbNewLine & "Please select the hotsync user you would like InfoSafe Plus to sync with." & vbNewLine & vbNewLine & "If prompted, click Continue to the warning message.", MsgBoxStyle.OkOnly, "InfoSafe - Select Hotsync User")
@@ -581,7 +580,7 @@ Module CommonMod
                 msg &= "5. Click the Configure Add-ins button" & vbNewLine & "6. Make sure the QuareNo InfoSafe item is checked"
                 MsgBox(msg, MsgBoxStyle.OkOnly, "InfoSafe - Blackberry Installation Instructions")
             End If
-            If install_type <> "Palm" Then DeleteDSN(tmpdb)
+            If install_type <> "Palm" Then DeleteDSN(sDSN)
 
         Catch ex As Exception
             ShowError(ex, "setup_install_type")
