@@ -300,9 +300,9 @@ Partial Friend Class MainForm
         Dim TotalCount As Integer
         Dim SelCount As Integer
         Dim Key As String
-        Dim I0 As Integer
+        Dim lastDeleted As Integer
         Dim removed As Integer
-        Dim idx1 As Integer
+        Dim nextRow As Integer
         Try
             ' Counts are taken before any removal; both loops stop once SelCount rows are handled.
             SelCount = gridMain.Rows.Selected.Count
@@ -323,7 +323,7 @@ Partial Friend Class MainForm
             'remove db entries
             For i = 1 To gridMain.Rows.Count - 1
                 If gridMain.Rows.Item(i).Selected Then
-                    I0 = i 'last focus
+                    lastDeleted = i 'last focus
                     Key = gridMain.GetData(i, 2)
                     delete_record(Key, "InfoSafeMain")
                     removed += 1 'total deleted
@@ -351,16 +351,16 @@ Partial Friend Class MainForm
             End If
             StatusBar1.Items.Item(0).Text = StatusBar1.Items.Item(0).Text & "(" & Trim(Str(gridMain.Rows.Count - 1)) & " records)"
             frmReady = True
-            ' After SelCount rows at or before I0 are removed, the row that followed I0 moves up
-            ' to I0 - SelCount + 1. With rows 2 and 6 selected, I0 is 6 and idx1 is 5, which is
-            ' where old row 7 now sits.
-            idx1 = I0 - SelCount + 1
-            If idx1 <= gridMain.Rows.Count - 1 And gridMain.Rows.Count > 1 Then
-                gridMain.Rows.Item(idx1).Selected = True
-            ElseIf idx1 > gridMain.Rows.Count - 1 And gridMain.Rows.Count > 0 Then
+            ' After SelCount rows at or before lastDeleted are removed, the row that followed
+            ' lastDeleted moves up to lastDeleted - SelCount + 1. With rows 2 and 6 selected,
+            ' lastDeleted is 6 and nextRow is 5, which is where old row 7 now sits.
+            nextRow = lastDeleted - SelCount + 1
+            If nextRow <= gridMain.Rows.Count - 1 And gridMain.Rows.Count > 1 Then
+                gridMain.Rows.Item(nextRow).Selected = True
+            ElseIf nextRow > gridMain.Rows.Count - 1 And gridMain.Rows.Count > 0 Then
                 gridMain.Rows.Item(gridMain.Rows.Count - 1).Selected = True
             End If
-            ShowFields(gridMain.GetData(Math.Min(idx1, gridMain.Rows.Count - 1), 2))
+            ShowFields(gridMain.GetData(Math.Min(nextRow, gridMain.Rows.Count - 1), 2))
             Exit Sub
         Catch excep As Exception
             ShowError(excep, "cmdDelete_Click")

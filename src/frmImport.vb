@@ -44,7 +44,7 @@ Friend Class frmImport
 	Dim import_file As Object
     ' The old version's files, written on Windows in code page 1252.
     Dim oldFile As IO.StreamReader
-    Dim ConfigKeyOld As String
+    Dim import_status As String
 	
 	'add variables
 	Dim add_array(42) As String
@@ -699,7 +699,7 @@ Friend Class frmImport
             ' Set before the save calls below, which select the target table by this value.
             CommonMod.activeDB = activeDB
 
-            ConfigKeyOld = CStr(0)
+            import_status = CStr(0)
             If My.Computer.FileSystem.FileExists(fn) Then
                 result = MsgBox("Old " & filetype & " were found, do you want to import them?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Import " & filetype)
 
@@ -735,12 +735,12 @@ Friend Class frmImport
                             tempstr2 = CreateKey(tempstr)
                             If InstallType <> "Win" Then
                                 'all Palm files are saved as category 8
-                                ConfigKeyOld = CStr(8)
+                                import_status = CStr(8)
                             End If
                             If CommonMod.activeDB = "field" Then
-                                save_master_field("add", CShort(ConfigKeyOld), tempstr2, tempstr)
+                                save_master_field("add", CShort(import_status), tempstr2, tempstr)
                             ElseIf CommonMod.activeDB = "cat" Then
-                                save_master_cat("add", CShort(ConfigKeyOld), tempstr2, tempstr, add_array(0), add_array(1), add_array(2), add_array(3), add_array(4), add_array(5), add_array(6), add_array(7), add_array(8), add_array(9), "", "")
+                                save_master_cat("add", CShort(import_status), tempstr2, tempstr, add_array(0), add_array(1), add_array(2), add_array(3), add_array(4), add_array(5), add_array(6), add_array(7), add_array(8), add_array(9), "", "")
                             End If
                             num_imported = num_imported + 1
                             lblCount.Text = "Importing " & filetype & ": " & Str(num_imported)

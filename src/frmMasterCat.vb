@@ -91,7 +91,7 @@ Friend Class frmMasterCat
         Dim key As String
         Dim tempcat As String
         Dim tempstat As Short
-        Dim perm As Short
+        Dim newStatus As Short
         Dim temppos As Integer
 		Try
 			
@@ -102,7 +102,7 @@ Friend Class frmMasterCat
 			' lblStatus holds the status copied from grid column 14 by cmdEdit_Click. It is only
 			' used when the button is in edit mode.
 			If Not lblStatus.Text = "" Then tempstat = CShort(lblStatus.Text)
-			perm = 0
+			newStatus = 0
 			
 			tempcat = txtCat.Text
 			key = ""
@@ -119,26 +119,26 @@ Friend Class frmMasterCat
 					' kept and nothing is saved, rather than deleted for an add that cannot happen.
 					If gridMaster.FindRow(key, 1, 13, True) > 0 Then Exit Sub
 					delete_master(lblKey.Text)
-					If Not InstallType = "Win" Then perm = 8
+					If Not InstallType = "Win" Then newStatus = 8
 					If activeDB = "field" Then
-						save_master_field("add", perm, key, tempcat)
+						save_master_field("add", newStatus, key, tempcat)
 					ElseIf activeDB = "cat" Then 
-                        save_master_cat("add", perm, key, tempcat, cboField1.Text, cboField2.Text, cboField3.Text, cboField4.Text, cboField5.Text, cboField6.Text, cboField7.Text, cboField8.Text, cboField9.Text, cboField10.Text, cboField11.Text, cboField12.Text)
+                        save_master_cat("add", newStatus, key, tempcat, cboField1.Text, cboField2.Text, cboField3.Text, cboField4.Text, cboField5.Text, cboField6.Text, cboField7.Text, cboField8.Text, cboField9.Text, cboField10.Text, cboField11.Text, cboField12.Text)
 					End If
 				Else
 					If Not InstallType = "Win" Then
 						' An updated row gets status 4, but a row still at 8 keeps 8. On "Win"
-						' installs perm stays 0.
+						' installs newStatus stays 0.
 						If tempstat <> 8 Then
-							perm = 4
+							newStatus = 4
 						Else
-							perm = 8
+							newStatus = 8
 						End If
 					End If
 					If activeDB = "field" Then
-						save_master_field("update", perm, key, tempcat)
+						save_master_field("update", newStatus, key, tempcat)
 					ElseIf activeDB = "cat" Then 
-                        save_master_cat("update", perm, key, tempcat, cboField1.Text, cboField2.Text, cboField3.Text, cboField4.Text, cboField5.Text, cboField6.Text, cboField7.Text, cboField8.Text, cboField9.Text, cboField10.Text, cboField11.Text, cboField12.Text)
+                        save_master_cat("update", newStatus, key, tempcat, cboField1.Text, cboField2.Text, cboField3.Text, cboField4.Text, cboField5.Text, cboField6.Text, cboField7.Text, cboField8.Text, cboField9.Text, cboField10.Text, cboField11.Text, cboField12.Text)
 					End If
 				End If
 			Else
@@ -157,11 +157,11 @@ Friend Class frmMasterCat
 						End If
 				End Select
 				
-				If Not InstallType = "Win" Then perm = 8
+				If Not InstallType = "Win" Then newStatus = 8
 				If activeDB = "field" Then
-					save_master_field("add", perm, key, tempcat)
+					save_master_field("add", newStatus, key, tempcat)
                 ElseIf activeDB = "cat" Then
-                    save_master_cat("add", perm, key, tempcat, cboField1.Text, cboField2.Text, cboField3.Text, cboField4.Text, cboField5.Text, cboField6.Text, cboField7.Text, cboField8.Text, cboField9.Text, cboField10.Text, cboField11.Text, cboField12.Text)
+                    save_master_cat("add", newStatus, key, tempcat, cboField1.Text, cboField2.Text, cboField3.Text, cboField4.Text, cboField5.Text, cboField6.Text, cboField7.Text, cboField8.Text, cboField9.Text, cboField10.Text, cboField11.Text, cboField12.Text)
 				End If
 			End If
 			
