@@ -968,7 +968,7 @@ Module CommonMod
         Dim entry As String
         Try
             Dim length As Integer
-            entry = New String(Chr(0), 255)
+            entry = New String(CChar(Chr(0)), 255)
             length = GetPrivateProfileString(AppTitle, KeyTitle, default_val, entry, Len(entry), Filename)
             ReadINI = entry.Substring(0, length)
         Catch ex As Exception
